@@ -7,7 +7,7 @@ Public NotInheritable Class AboutBox1
         Dim ClickOnceVersionText As String
 
         'Falls Sondertest ausgeführt wird Logo anpassen
-        If SondertestHeld = True Then
+        If Main.SondertestHeld = True Then
             ' Both branches assign the image, so the logo never depends on which image the
             ' designer loaded.
             LogoPictureBox.Image = My.Resources.LogobigblackHeld
@@ -48,10 +48,10 @@ Public NotInheritable Class AboutBox1
             Me.TextBoxDescription.Visible = False
         Else
             Me.TextBoxDescription.Visible = True
-            If SondertestHeld = True Then   'Spezialtext zu Sondertest hinzufügen
+            If Main.SondertestHeld = True Then   'Spezialtext zu Sondertest hinzufügen
                 Dim SondertestText As String
                 ' Any value of Sprache other than "de" selects the English sentence.
-                If Sprache = "de" Then
+                If Main.Sprache = "de" Then
                     SondertestText = "Dieser Reaktionstest wurde für die Fa. Muster Motorradmode entwickelt."
                 Else
                     SondertestText = "This reaction test was developed for the company Muster Motorradmode."

@@ -4,7 +4,7 @@
 ' curves of stopping distance over speed; any other value selects a bar of the distance parts at
 ' the current speed, with guide lines. Rechnen leaves its results in fields that Anhalteweg and
 ' the bar read. So Main.Reaktionszeit and Main.Umsetzzeit are overwritten for the comparison runs,
-' then restored, and Rechnen(Geschwindigkeit()) is run again.
+' then restored, and Rechnen(Geschwindigkeit) is run again.
 Imports System.Resources
 Imports System.Runtime.InteropServices
 
@@ -34,26 +34,26 @@ Partial Public Class Auswertung
         If KurvenFlag = 1 Then
             Speedmax = VMAX 'Skalierung Geschwindigkeit B-Linie
         Else
-            Speedmax = Geschwindigkeit()
+            Speedmax = Geschwindigkeit
         End If
         ' Rechnen has to run before Anhalteweg is read. In bar mode this same call leaves the
         ' distance fields that the bars are drawn from further down.
         Rechnen(Speedmax)
-        Waymax = Anhalteweg() 'Skalierung Anhalteweg
+        Waymax = Anhalteweg 'Skalierung Anhalteweg
 
         'X-Schritte bestimmung
         XSchritte = Schritte(0, Waymax)
-        ' niik and Wmax() are read straight after each Schritte call, before the Y call, so the X
+        ' niik and Wmax are read straight after each Schritte call, before the Y call, so the X
         ' count and maximum are taken first.
         nXSchritte = niik
-        Xmax = Wmax()
+        Xmax = Wmax
 
         'y-Schritte bestimmung
         YSchritte = Schritte(0, Speedmax + (Speedmax * 0.05))
         ' The Y range gets 5 % headroom above the top speed. For example, 100 km/h is stepped over
         ' 0 to 105.
         nYSchritte = niik
-        Ymax = Wmax()
+        Ymax = Wmax
 
         'X-Max definieren (Linie "Bewegung bis zum stehen")
         Dim pulldownX = PictureBoxRahmen.Width - R_LINKS - R_RECHTS  'Anzahl Pixel bezogen auf den nutzbaren Bereich (PictureBoxRahmen) in mm
@@ -174,7 +174,7 @@ Partial Public Class Auswertung
             For i As Object = 1 To Speedmax
                 Rechnen(i)
                 P1 = P2
-                P2.X = R_LINKS + (Anhalteweg() * RxScale)
+                P2.X = R_LINKS + (Anhalteweg * RxScale)
                 P2.Y = R_OBEN + ((Ymax - i) * RyScale)
                 e.Graphics.DrawLine(objPen, P1, P2)
             Next
@@ -189,7 +189,7 @@ Partial Public Class Auswertung
             For i As Object = 1 To Speedmax
                 Rechnen(i)
                 P1 = P2
-                P2.X = R_LINKS + (Anhalteweg() * RxScale)
+                P2.X = R_LINKS + (Anhalteweg * RxScale)
                 P2.Y = R_OBEN + ((Ymax - i) * RyScale)
                 e.Graphics.DrawLine(objPen, P1, P2)
             Next
@@ -206,7 +206,7 @@ Partial Public Class Auswertung
             For i As Object = 1 To Speedmax
                 Rechnen(i)
                 P1 = P2
-                P2.X = R_LINKS + (Anhalteweg() * RxScale)
+                P2.X = R_LINKS + (Anhalteweg * RxScale)
                 P2.Y = R_OBEN + ((Ymax - i) * RyScale)
                 e.Graphics.DrawLine(objPen, P1, P2)
             Next
@@ -214,7 +214,7 @@ Partial Public Class Auswertung
             ' the current speed's values once the loops end.
             Main.Reaktionszeit = ReaktionszeitRet    'Rücksetzen der richtigen Reaktionszeit
             Main.Umsetzzeit = UmsetzzeitRet  'Rücksetzen der richtigen Umsetzzeit
-            Rechnen(Geschwindigkeit()) 'Korrigieren um Haltefluchtlinie zu ermöglichen
+            Rechnen(Geschwindigkeit) 'Korrigieren um Haltefluchtlinie zu ermöglichen
 
             ' The thick magenta curve uses the restored times and is drawn last, so it lies over
             ' the comparison curves.
@@ -230,7 +230,7 @@ Partial Public Class Auswertung
             For i As Object = 1 To Speedmax
                 Rechnen(i)
                 P1 = P2
-                P2.X = R_LINKS + (Anhalteweg() * RxScale)
+                P2.X = R_LINKS + (Anhalteweg * RxScale)
                 P2.Y = R_OBEN + ((Ymax - i) * RyScale)
                 e.Graphics.DrawLine(objPen, P1, P2)
             Next
@@ -304,11 +304,11 @@ Partial Public Class Auswertung
 
             'Fluchtlinien
             P1.X = R_LINKS
-            P1.Y = R_OBEN + ((Ymax - Geschwindigkeit()) * RyScale)
+            P1.Y = R_OBEN + ((Ymax - Geschwindigkeit) * RyScale)
             ' The horizontal guide ends where the reaction, conversion, response and threshold
             ' distances end. Braking starts from that point.
             P2.X = R_LINKS + ((Reaktionsweg + Umsetzweg + Ansprechweg + Schwellweg) * RxScale)
-            P2.Y = R_OBEN + ((Ymax - Geschwindigkeit()) * RyScale)
+            P2.Y = R_OBEN + ((Ymax - Geschwindigkeit) * RyScale)
             e.Graphics.DrawLine(objPen, P1, P2)
 
             ' P1.Y stays at the speed height of the previous line. The slope then runs down to the
@@ -335,7 +335,7 @@ Partial Public Class Auswertung
             Main.Reaktionszeit = 300
             Rechnen(Geschwindigkeit)
             P1.X = R_LINKS + ((Reaktionsweg + Umsetzweg + Ansprechweg + Schwellweg) * RxScale)
-            P1.Y = R_OBEN + ((Ymax - Geschwindigkeit()) * RyScale)
+            P1.Y = R_OBEN + ((Ymax - Geschwindigkeit) * RyScale)
             P2.X = R_LINKS + ((Reaktionsweg + Umsetzweg + Ansprechweg + Schwellweg + Bremsweg) * RxScale)
             P2.Y = R_OBEN + (Ymax * RyScale)
             e.Graphics.DrawLine(objPen, P1, P2)
@@ -350,9 +350,9 @@ Partial Public Class Auswertung
             objPen.Width = 3 'Strichstärke festlegen
             'Haltelinie
             P1.X = R_LINKS
-            P1.Y = R_OBEN + ((Ymax - Geschwindigkeit()) * RyScale)
+            P1.Y = R_OBEN + ((Ymax - Geschwindigkeit) * RyScale)
             P2.X = R_LINKS + ((Reaktionsweg + Umsetzweg + Ansprechweg + Schwellweg) * RxScale)
-            P2.Y = R_OBEN + ((Ymax - Geschwindigkeit()) * RyScale)
+            P2.Y = R_OBEN + ((Ymax - Geschwindigkeit) * RyScale)
             e.Graphics.DrawLine(objPen, P1, P2)
             P1.X = P2.X
             P1.Y = P2.Y

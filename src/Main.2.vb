@@ -716,4 +716,11 @@ Partial Public Class Main
         Me.Invoke(New EventHandler(AddressOf ausgabe))
 
     End Sub
+
+    ''' <summary>
+    ''' Runs on the UI thread and hands the line just read (ArduinoAntwort) to Lesen.
+    ''' </summary>
+    Private Sub ausgabe(ByVal sender As Object, ByVal e As EventArgs)
+        Lesen()
+    End Sub
 End Class

@@ -18,22 +18,7 @@ Imports System.Math
 Partial Public Class Main
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>
-    ''' ANSI entry point of the MCI string interface. It takes the command text, a caller-allocated
-    ''' reply buffer and its length, and a callback window handle; it returns 0 on success. A ByVal
-    ''' String in a VB Declare lets the callee write into the buffer, which is why callers pass a
-    ''' pre-filled string.
-    ''' </summary>
-    Private Declare Function mciSendString Lib "winmm.dll" Alias "mciSendStringA" (ByVal lpstrCommand _
-         As String, ByVal lpstrReturnString As String, ByVal uReturnLength As Integer, _
-         ByVal hwndCallback As Integer) As Integer
-
     'Wie soll der Film in der Mitte angezeigt werden??
-
-    'Tests die mit einer gewissen Verzögerung gestartet werden sollen
-    Public NORMALER_TEST, HARDWARE_TEST, MPU_TEST, MPU_HARDWARE_TEST, HELD_TEST, HELD_TEST_START,
-        REAKTIONSTEST_ONLY As Object
-
 
     '+++++++++++++++++++++++++++ auswerten und dann Testanfordern ++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++ 
     Private Sub ButtonAuswertung_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonAuswertung.Click

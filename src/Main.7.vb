@@ -41,6 +41,17 @@ Partial Public Class Main
     End Enum
 
     ''' <summary>
+    ''' The sub-tests of Reaktionstest2 in the order they run; the values are the aktTest numbers
+    ''' that Reaktionstest2 draws and ends on (13 optical, 14 acoustic, 15 random, 17 totals).
+    ''' </summary>
+    Public Enum Tests
+        Optisch = RT_Status.RT_OPTISCH
+        Akustisch = RT_Status.RT_AKUSTISCH
+        Zufall = RT_Status.RT_OPTAKU
+        Ende = RT_Status.RT_TEST2_ENDE
+    End Enum
+
+    ''' <summary>
     ''' Fills the form with the result panel, formats and rates Reaktionszeit, then stacks the
     ''' labels from y = 80 downward, each centered on the form width.
     ''' </summary>

@@ -3,8 +3,8 @@
 ' constructor and disposal. The WithEvents fields let event handlers in the class attach through
 ' Handles clauses. They stay Nothing until InitializeComponent has run in the constructor. Fields
 ' marked Shared belong to the class itself, so their values last as long as the process and other
-' code can reach them as Main.Name. A string-command entry point of the Windows multimedia library
-' is declared for the class to call.
+' code can reach them as Main.Name. The film is driven through mciSendString, the string-command
+' entry point of the Windows multimedia library (here its stand-in in stubs/Winmm.vb).
 Imports System
 Imports System.IO.Ports
 Imports System.Runtime.InteropServices
@@ -131,13 +131,6 @@ Partial Public Class Main
     ''' </summary>
     Public REAKTIONSTEST_ONLY = 4
     Public REAKTIONSTEST_ONLY_START = 5
-
-    ''' <summary>
-    ''' The Alias binds to the ANSI entry point, so the command and reply strings are converted to
-    ''' the system code page. The return value is an MCI error code, zero on success. Any reply is
-    ''' written into lpstrReturnString, up to uReturnLength characters.
-    ''' </summary>
-    Private Declare Function mciSendString Lib "winmm.dll" Alias "mciSendStringA" (ByVal lpstrCommand As String, ByVal lpstrReturnString As String, ByVal uReturnLength As Integer, ByVal hwndCallback As Integer) As Integer
 
     ''' <summary>
     ''' InitializeComponent must run first, because it creates the controls and assigns the
