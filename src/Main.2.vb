@@ -702,6 +702,13 @@ Partial Public Class Main
         cntTimer2 += 1
     End Sub
 
+    ' Mono never raises SerialPort.DataReceived, so there a timer looks for received bytes and
+    ' calls the handler itself.
+    Private WithEvents TimerEmpfang As New System.Windows.Forms.Timer With {.Interval = 10, .Enabled = Type.GetType("Mono.Runtime") IsNot Nothing}
+    Private Sub TimerEmpfang_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles TimerEmpfang.Tick
+        If SerialPort1.IsOpen AndAlso SerialPort1.BytesToRead > 0 Then SerialPort1_DataReceived(SerialPort1, Nothing)
+    End Sub
+
     Private Sub SerialPort1_DataReceived(ByVal sender As Object, ByVal e As IO.Ports.SerialDataReceivedEventArgs) Handles SerialPort1.DataReceived
 
         Try

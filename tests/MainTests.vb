@@ -1,12 +1,28 @@
 Module MainTests
 
     Public Sub TestMainFensterStartet()
-        Dim Fenster = Global.Reaktionstest.My.MyProject.Forms.Main
-        Fenster.Show()
-        Application.DoEvents()
+        Environment.SetEnvironmentVariable("REAKTIONSTEST_ARDUINO", Nothing)
+        Dim Fenster = NeuesMain()
         Pruefe(Fenster.Visible, "Main ist nicht sichtbar")
         Pruefe(Fenster.LabelHinweis.Text.StartsWith("Reaktionstestgerät mit dem PC verbinden"), Fenster.LabelHinweis.Text)
         Pruefe(Not Fenster.ButtonStart.Visible, "ButtonStart sichtbar ohne Gerät")
+    End Sub
+
+    Public Sub TestNormalerReaktionstestMisstZeiten()
+        Dim Fenster = MainMitGeraet()
+        Fenster.ButtonStart.PerformClick()
+        Pruefe(Warte(Function() Fenster.LabelHinweis.Text.StartsWith("Zum Starten"), 3000), Fenster.LabelHinweis.Text)
+        Pedal("gas")
+        Pruefe(Warte(Function() Fenster.LabelHinweis.Text.StartsWith("Bei Rot"), 3000), Fenster.LabelHinweis.Text)
+        Pruefe(Warte(Function() Fenster.LabelHinweis.Text = "Jetzt schnell auf die Bremse", 7000), Fenster.LabelHinweis.Text)
+        Pedal("gas los", 300)
+        Pedal("bremse")
+        Pruefe(Warte(Function() Fenster.LabelUmsetzzeit.Text <> "", 3000), "keine Umsetzzeit: " & Fenster.LabelHinweis.Text)
+        Pedal("bremse los")
+        Pruefe(Fenster.LabelHinweis.Text.StartsWith("Glückwunsch"), Fenster.LabelHinweis.Text)
+        Dim Reaktion = Sekunden(Fenster.LabelReaktionszeit.Text), Umsetzung = Sekunden(Fenster.LabelUmsetzzeit.Text)
+        Pruefe(Reaktion > 0 AndAlso Reaktion < 0.3, "Reaktionszeit " & Fenster.LabelReaktionszeit.Text)
+        Pruefe(Umsetzung >= 0.28 AndAlso Umsetzung < 0.6, "Umsetzzeit " & Fenster.LabelUmsetzzeit.Text)
     End Sub
 
 End Module
