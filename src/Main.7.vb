@@ -131,10 +131,10 @@ Partial Public Class Main
 
         ' Leaves an empty row where the hidden comparison labels would sit.
         uBoundy += uBoxy
-        lbl_Held_fenroNor_Reaktionszeit.Visible = False
-        lbl_Held_fenroNor.Visible = False
-        lbl_Held_fenroNor_.Visible = False
-        lbl_Held_fenroNor_Reaktionszeit_Wert.Visible = False
+        lbl_Held_eVest_Reaktionszeit.Visible = False
+        lbl_Held_eVest.Visible = False
+        lbl_Held_eVest_.Visible = False
+        lbl_Held_eVest_Reaktionszeit_Wert.Visible = False
 
 
 
@@ -211,7 +211,7 @@ Partial Public Class Main
             'Reaktionszeitschreiben localize
             lbl_Held_Headline.Text = "Reaction times"
             lbl_Held_Reaktionszeit.Text = "Your result:"
-            lbl_Held_fenroNor_Reaktionszeit.Text = "Result"
+            lbl_Held_eVest_Reaktionszeit.Text = "Result"
             lbl_Held_Neuer_Versuch.Text = "Want to try again? Press Clutch!"
 
         Else
@@ -247,14 +247,14 @@ Partial Public Class Main
             ' Reaktionszeitschreiben localize
             lbl_Held_Headline.Text = "Reaktionszeiten"
             lbl_Held_Reaktionszeit.Text = "Deine Reaktionszeit:"
-            lbl_Held_fenroNor_Reaktionszeit.Text = "Reaktionszeit"
+            lbl_Held_eVest_Reaktionszeit.Text = "Reaktionszeit"
             lbl_Held_Neuer_Versuch.Text = "Neuer Versuch? Kupplung ziehen!"
 
         End If
         ' These texts are the same in both languages.
-        lbl_Held_fenroNor.Text = "fenroNor"
-        lbl_Held_fenroNor_.Text = ":"
-        lbl_Held_fenroNor_Reaktionszeit_Wert.Text = "0,060 s"
+        lbl_Held_eVest.Text = "fenroNor"
+        lbl_Held_eVest_.Text = ":"
+        lbl_Held_eVest_Reaktionszeit_Wert.Text = "0,060 s"
 
     End Sub
 

@@ -5,6 +5,8 @@ Module Geraet
     Const Port As String = "/dev/ttyUSB80"
     Const GeraeteSeite As String = "/tmp/reaktionstest-geraet"
     Private Socat, Attrappe As Process
+    ' Was die Attrappe protokolliert: "<- Befehl" und "-> Antwort".
+    Private ReadOnly Gesendet As New Concurrent.ConcurrentQueue(Of String)
 
     Function MainMitGeraet() As Main
         If Attrappe Is Nothing Then
@@ -15,7 +17,10 @@ Module Geraet
             Dim Start As New ProcessStartInfo("mono", AppDomain.CurrentDomain.BaseDirectory & "../../../../stubs/Geraet/bin/Debug/net48/Geraet.exe " & GeraeteSeite)
             Start.UseShellExecute = False
             Start.RedirectStandardInput = True
+            Start.RedirectStandardOutput = True
             Attrappe = Process.Start(Start)
+            AddHandler Attrappe.OutputDataReceived, Sub(s, e) Gesendet.Enqueue(e.Data)
+            Attrappe.BeginOutputReadLine()
             AddHandler AppDomain.CurrentDomain.ProcessExit, Sub()
                                                                Attrappe.Kill()
                                                                Socat.Kill()
@@ -27,9 +32,12 @@ Module Geraet
         Return Fenster
     End Function
 
+    Private Fenster As Main
+
     Function NeuesMain() As Main
+        If Fenster IsNot Nothing Then Fenster.SerialPort1.Close()
         Global.Reaktionstest.My.MyProject.Forms.Main = Nothing
-        Dim Fenster = Global.Reaktionstest.My.MyProject.Forms.Main
+        Fenster = Global.Reaktionstest.My.MyProject.Forms.Main
         Fenster.Show()
         Application.DoEvents()
         Return Fenster
@@ -42,8 +50,31 @@ Module Geraet
         Warte(Function() False, DanachMs)
     End Sub
 
+    ' Wartet, bis die Attrappe den Code sendet (frühere Meldungen werden verworfen).
+    Function WarteAufCode(ByVal Code As Integer, ByVal Millisekunden As Integer) As Boolean
+        Dim Zeile As String = Nothing
+        Return Warte(Function() Gesendet.TryDequeue(Zeile) AndAlso Zeile = "-> " & Code, Millisekunden)
+    End Function
+
     Function Sekunden(ByVal Anzeige As String) As Double
         Return Val(Anzeige.Replace(",", "."))
     End Function
+
+End Module
+
+' Schließt jede Meldung (MsgBox) mit OK, sobald sie offen ist, und merkt sich ihren Titel.
+Module Meldungen
+
+    Public Titel As New List(Of String)
+    Private WithEvents Uhr As New Timer With {.Interval = 100, .Enabled = True}
+
+    Private Sub Uhr_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Uhr.Tick
+        For Each Offen As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If Offen.GetType().Name = "MessageBoxForm" Then
+                Titel.Add(Offen.Text)
+                Offen.DialogResult = DialogResult.OK
+            End If
+        Next
+    End Sub
 
 End Module
