@@ -34,3 +34,31 @@ Module GeraetTests
     End Sub
 
 End Module
+
+Module Reaktionstest2Tests
+
+    Public Sub TestZweiterTestOptischMitEinemVersuch()
+        Dim Fenster = MainMitGeraet()
+        Dim Dialog = Global.Reaktionstest.My.MyProject.Forms.Reaktionstest2
+        ImDialog(Sub() Fenster.Reaktionstest2ToolStripMenuItem.PerformClick(),
+                 Sub()
+                     Try
+                         Pruefe(Warte(Function() Dialog.IsHandleCreated AndAlso Dialog.Visible, 5000), "Reaktionstest2 nicht offen")
+                         Fenster.Invoke(Sub() Dialog.ButtonStart.PerformClick())
+                         Pruefe(WarteAufCode(56, 3000), "kein Start")
+                         Pedal("gas", 100)
+                         Pedal("gas los")
+                         Pruefe(WarteAufCode(58, 7000), "kein Rot")
+                         Warte(Function() False, 300)
+                         Pedal("bremse", 200)
+                         Pedal("bremse los")
+                         Pruefe(Warte(Function() Dialog.aktTest = Global.Reaktionstest.Main.Tests.Akustisch, 3000), "optischer Test nicht beendet: " & Dialog.LabelHinweis.Text)
+                         Pruefe(Dialog.iMW_optisch(0) >= 300 AndAlso Dialog.iMW_optisch(0) < 2000, "Zeit " & Dialog.iMW_optisch(0))
+                         Pruefe(Dialog.Label_MessWertoptisch.Text.Contains("1:  0"), Dialog.Label_MessWertoptisch.Text)
+                     Finally
+                         Fenster.Invoke(Sub() Dialog.Close())
+                     End Try
+                 End Sub)
+    End Sub
+
+End Module

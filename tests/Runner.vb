@@ -36,10 +36,28 @@ Module Runner
         Dim Ende = Now.AddMilliseconds(Millisekunden)
         Do Until Bedingung()
             If Now > Ende Then Return False
-            Application.DoEvents()
+            ' Nur der Oberflächen-Thread (STA) pumpt Nachrichten; ein Arbeiter-Thread wartet nur.
+            If Threading.Thread.CurrentThread.GetApartmentState() = Threading.ApartmentState.STA Then Application.DoEvents()
             Threading.Thread.Sleep(10)
         Loop
         Return True
     End Function
+
+    ' Öffnet einen modalen Dialog auf dem Oberflächen-Thread; der Ablauf läuft derweil auf einem
+    ' Arbeiter-Thread und schließt den Dialog am Ende.
+    Sub ImDialog(ByVal Oeffnen As Action, ByVal Ablauf As Action)
+        Dim Fehler As Exception = Nothing
+        Dim Arbeiter As New Threading.Thread(Sub()
+                                                 Try
+                                                     Ablauf()
+                                                 Catch ex As Exception
+                                                     Fehler = ex
+                                                 End Try
+                                             End Sub)
+        Arbeiter.Start()
+        Oeffnen()
+        Arbeiter.Join()
+        If Fehler IsNot Nothing Then Throw Fehler
+    End Sub
 
 End Module

@@ -16,7 +16,8 @@ Module Geraet
         WartenTaster    ' "35": waits for the button on the device
         NurGruen        ' "30": green, red follows after a random time
         NurRot          ' red, waits for the brake
-        Test2Gruen      ' "5": green, red follows after a random time
+        Test2Bereit     ' "5": each tap on the gas pedal starts a trial
+        Test2Gruen      ' green, red follows after a random time
         Test2Rot        ' red, waits up to 2 s for the brake
         Hardware        ' "9": reports the pedals
         Mpu             ' "8"/"10": reports the keys
@@ -111,8 +112,9 @@ Module Geraet
                 Senden(Umsetzung)
             Case "5"
                 Senden(56)
-                Senden(57)
-                Weiter(Phase.Test2Gruen, Zufall.Next(2000, 5000))
+                Weiter(Phase.Test2Bereit, -1)
+            Case "6"
+                Weiter(Phase.Ruhe, -1)
             Case "9"
                 Senden(90)
                 Senden(Firmware1)
@@ -172,6 +174,11 @@ Module Geraet
                     Weiter(Phase.Ruhe, -1)
                     Senden(34)
                 End If
+            Case Phase.Test2Bereit
+                If Eingabe = "gas" Then
+                    Senden(57)
+                    Weiter(Phase.Test2Gruen, Zufall.Next(2000, 5000))
+                End If
             Case Phase.Test2Rot
                 If Eingabe = "bremse" Then Test2Ende(Vergangen())
             Case Phase.Hardware
@@ -211,7 +218,7 @@ Module Geraet
     End Sub
 
     Private Sub Test2Ende(ByVal Zeit As Integer)
-        Weiter(Phase.Ruhe, -1)
+        Weiter(Phase.Test2Bereit, -1)
         Senden(59)
         Senden(Zeit)
     End Sub
