@@ -56,6 +56,19 @@ Module Geraet
         Return Warte(Function() Gesendet.TryDequeue(Zeile) AndAlso Zeile = "-> " & Code, Millisekunden)
     End Function
 
+    ' Ein normaler Test über das Gerät: Start, Gas halten, bei Rot vom Gas und auf die Bremse.
+    Sub NormalerTest(ByVal Fenster As Main)
+        Fenster.ButtonStart.PerformClick()
+        Pruefe(Warte(Function() Fenster.LabelHinweis.Text.StartsWith("Zum Starten"), 3000), Fenster.LabelHinweis.Text)
+        Pedal("gas")
+        Pruefe(Warte(Function() Fenster.LabelHinweis.Text.StartsWith("Bei Rot"), 3000), Fenster.LabelHinweis.Text)
+        Pruefe(Warte(Function() Fenster.LabelHinweis.Text = "Jetzt schnell auf die Bremse", 7000), Fenster.LabelHinweis.Text)
+        Pedal("gas los", 300)
+        Pedal("bremse")
+        Pruefe(Warte(Function() Fenster.LabelUmsetzzeit.Text <> "", 3000), "keine Umsetzzeit: " & Fenster.LabelHinweis.Text)
+        Pedal("bremse los")
+    End Sub
+
     Function Sekunden(ByVal Anzeige As String) As Double
         Return Val(Anzeige.Replace(",", "."))
     End Function

@@ -56,7 +56,7 @@ Module Reaktionstest2Tests
                          Pruefe(Dialog.iMW_optisch(0) >= 300 AndAlso Dialog.iMW_optisch(0) < 2000, "Zeit " & Dialog.iMW_optisch(0))
                          Pruefe(Dialog.Label_MessWertoptisch.Text.Contains("1:  0"), Dialog.Label_MessWertoptisch.Text)
                      Finally
-                         Fenster.Invoke(Sub() Dialog.Close())
+                         Fenster.BeginInvoke(New Action(Sub() Dialog.Close()))
                      End Try
                  End Sub)
     End Sub
