@@ -7,29 +7,24 @@ Module FilmTests
     End Function
 
     Public Sub TestFilmLaeuftBeiGruenUndHaeltBeiErgebnis()
-        Dim Daten = IO.Path.Combine(IO.Path.GetTempPath(), "reaktionstest-film")
-        IO.Directory.CreateDirectory(Daten & "/G.Brivador")
-        IO.File.WriteAllText(Daten & "/film.mpg", "")
-        IO.File.WriteAllText(Daten & "/G.Brivador/Reaktionstest.config", "Film=" & Daten & "/film.mpg" & vbCrLf)
-        Dim Vorher = Environment.GetEnvironmentVariable("XDG_DATA_HOME")
-        Environment.SetEnvironmentVariable("XDG_DATA_HOME", Daten)
-        Try
-            Dim Fenster = MainMitGeraet()
-            Gleich("paused", FilmModus(), "Film nach dem Öffnen")
-            Fenster.ButtonStart.PerformClick()
-            Pedal("gas")
-            Pruefe(Warte(Function() Fenster.LabelHinweis.Text.StartsWith("Bei Rot"), 3000), Fenster.LabelHinweis.Text)
-            Gleich("playing", FilmModus(), "Film bei Grün")
-            Pruefe(Warte(Function() Fenster.PictureBox0.Visible, 7000), "kein Tier bei Rot")
-            Pedal("gas los", 200)
-            Pedal("bremse")
-            Pruefe(Warte(Function() Fenster.LabelHinweis.Text.StartsWith("Glückwunsch"), 3000), Fenster.LabelHinweis.Text)
-            Pedal("bremse los")
-            Gleich("paused", FilmModus(), "Film nach dem Ergebnis")
-            Pruefe(Not Fenster.PictureBox0.Visible, "Tier bleibt sichtbar")
-        Finally
-            Environment.SetEnvironmentVariable("XDG_DATA_HOME", Vorher)
-        End Try
+        Dim Film = IO.Path.Combine(IO.Path.GetTempPath(), "film.mpg")
+        IO.File.WriteAllText(Film, "")
+        MitKonfig("Film=" & Film & vbCrLf,
+                  Sub(Datei)
+                      Dim Fenster = MainMitGeraet()
+                      Gleich("paused", FilmModus(), "Film nach dem Öffnen")
+                      Fenster.ButtonStart.PerformClick()
+                      Pedal("gas")
+                      Pruefe(Warte(Function() Fenster.LabelHinweis.Text.StartsWith("Bei Rot"), 3000), Fenster.LabelHinweis.Text)
+                      Gleich("playing", FilmModus(), "Film bei Grün")
+                      Pruefe(Warte(Function() Fenster.PictureBox0.Visible, 7000), "kein Tier bei Rot")
+                      Pedal("gas los", 200)
+                      Pedal("bremse")
+                      Pruefe(Warte(Function() Fenster.LabelHinweis.Text.StartsWith("Glückwunsch"), 3000), Fenster.LabelHinweis.Text)
+                      Pedal("bremse los")
+                      Gleich("paused", FilmModus(), "Film nach dem Ergebnis")
+                      Pruefe(Not Fenster.PictureBox0.Visible, "Tier bleibt sichtbar")
+                  End Sub)
     End Sub
 
 End Module

@@ -69,6 +69,20 @@ Module Geraet
         Pedal("bremse los")
     End Sub
 
+    ' Führt den Ablauf mit dieser Config-Datei in einem eigenen Datenordner (XDG_DATA_HOME) aus.
+    Sub MitKonfig(ByVal Inhalt As String, ByVal Ablauf As Action(Of String))
+        Dim Daten = IO.Path.Combine(IO.Path.GetTempPath(), "reaktionstest-daten")
+        IO.Directory.CreateDirectory(Daten & "/G.Brivador")
+        IO.File.WriteAllText(Daten & "/G.Brivador/Reaktionstest.config", Inhalt)
+        Dim Vorher = Environment.GetEnvironmentVariable("XDG_DATA_HOME")
+        Environment.SetEnvironmentVariable("XDG_DATA_HOME", Daten)
+        Try
+            Ablauf(Daten & "/G.Brivador/Reaktionstest.config")
+        Finally
+            Environment.SetEnvironmentVariable("XDG_DATA_HOME", Vorher)
+        End Try
+    End Sub
+
     Function Sekunden(ByVal Anzeige As String) As Double
         Return Val(Anzeige.Replace(",", "."))
     End Function

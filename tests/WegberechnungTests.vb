@@ -21,4 +21,37 @@ Module WegberechnungTests
                  End Sub)
     End Sub
 
+    ' LKW (Index 10: 4,5 m/s²); unlesbare Geschwindigkeit wird 50, zu hohe 200 (VMAX); beim
+    ' Schließen werden die geänderten Werte in die Config geschrieben.
+    Public Sub TestAuswertungLkwUndFalscheGeschwindigkeit()
+        MitKonfig("", Sub(Datei)
+                          Dim Fenster = MainMitGeraet()
+                          NormalerTest(Fenster)
+                          Dim Dialog = Global.Reaktionstest.My.MyProject.Forms.Auswertung
+                          ImDialog(Sub() Fenster.ButtonAuswertung.PerformClick(),
+                                   Sub()
+                                       Try
+                                           Pruefe(Warte(Function() Dialog.IsHandleCreated AndAlso Dialog.Visible, 5000), "Auswertung nicht offen")
+                                           Warte(Function() Dialog.LabelReaktionszeitms.Text.StartsWith("tR"), 3000)
+                                           Fenster.Invoke(Sub() Dialog.ComboBoxFahzeugart.SelectedIndex = 1)
+                                           Gleich(Format(4.5, "0.# m/s²"), Dialog.LabelVerzoegerungWert.Text, "Verzögerung LKW")
+                                           Gleich(Format(50 * 50 / 4.5 / 25.92, "sB = 0.0 m"), Dialog.LabelBremswegm.Text, "Bremsweg LKW")
+                                           For Each Eingabe In {"schnell", "500"}
+                                               Fenster.Invoke(Sub()
+                                                                  Dialog.TextBoxGeschwindigkeit.Focus()
+                                                                  Dialog.TextBoxGeschwindigkeit.Text = Eingabe
+                                                                  Dialog.ButtonZurück.Focus()
+                                                              End Sub)
+                                               Gleich(If(Eingabe = "500", "200 km/h", "50 km/h"), Dialog.TextBoxGeschwindigkeit.Text, "Geschwindigkeit aus " & Eingabe)
+                                           Next
+                                           Gleich(Format(200 * 200 / 4.5 / 25.92, "sB = 0.0 m"), Dialog.LabelBremswegm.Text, "Bremsweg bei 200")
+                                       Finally
+                                           Fenster.BeginInvoke(New Action(Sub() Dialog.Close()))
+                                       End Try
+                                   End Sub)
+                          Dim Zeilen = IO.File.ReadAllLines(Datei)
+                          Pruefe(Zeilen.Contains("Fahrzeugart = 1") AndAlso Zeilen.Contains("Geschwindigkeit = 200"), String.Join("|", Zeilen))
+                      End Sub)
+    End Sub
+
 End Module
