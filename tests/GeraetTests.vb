@@ -37,24 +37,34 @@ End Module
 
 Module Reaktionstest2Tests
 
-    Public Sub TestZweiterTestOptischMitEinemVersuch()
+    ' Je ein Versuch optisch, akustisch und zufällig (immer gebremst: Treffer oder Fehler), dann
+    ' das Gesamtergebnis.
+    Public Sub TestZweiterTestLaeuftBisZumGesamtergebnis()
         Dim Fenster = MainMitGeraet()
         Dim Dialog = Global.Reaktionstest.My.MyProject.Forms.Reaktionstest2
         ImDialog(Sub() Fenster.Reaktionstest2ToolStripMenuItem.PerformClick(),
                  Sub()
                      Try
                          Pruefe(Warte(Function() Dialog.IsHandleCreated AndAlso Dialog.Visible, 5000), "Reaktionstest2 nicht offen")
-                         Fenster.Invoke(Sub() Dialog.ButtonStart.PerformClick())
-                         Pruefe(WarteAufCode(56, 3000), "kein Start")
-                         Pedal("gas", 100)
-                         Pedal("gas los")
-                         Pruefe(WarteAufCode(58, 7000), "kein Rot")
-                         Warte(Function() False, 300)
-                         Pedal("bremse", 200)
-                         Pedal("bremse los")
-                         Pruefe(Warte(Function() Dialog.aktTest = Global.Reaktionstest.Main.Tests.Akustisch, 3000), "optischer Test nicht beendet: " & Dialog.LabelHinweis.Text)
-                         Pruefe(Dialog.iMW_optisch(0) >= 300 AndAlso Dialog.iMW_optisch(0) < 2000, "Zeit " & Dialog.iMW_optisch(0))
+                         For Each Naechster In {Global.Reaktionstest.Main.Tests.Akustisch, Global.Reaktionstest.Main.Tests.Zufall, Global.Reaktionstest.Main.Tests.Ende}
+                             Fenster.Invoke(Sub() Dialog.ButtonStart.PerformClick())
+                             Pruefe(WarteAufCode(56, 3000), "kein Start vor " & Naechster.ToString())
+                             Pedal("gas", 100)
+                             Pedal("gas los")
+                             Pruefe(WarteAufCode(58, 7000), "kein Signal vor " & Naechster.ToString())
+                             Warte(Function() False, 300)
+                             Pedal("bremse", 200)
+                             Pedal("bremse los")
+                             Pruefe(Warte(Function() Dialog.aktTest = Naechster, 3000), "nicht weiter zu " & Naechster.ToString() & ": " & Dialog.LabelHinweis.Text)
+                         Next
+                         Pruefe(Dialog.iMW_optisch(0) >= 300 AndAlso Dialog.iMW_optisch(0) < 2000, "optisch " & Dialog.iMW_optisch(0))
                          Pruefe(Dialog.Label_MessWertoptisch.Text.Contains("1:  0"), Dialog.Label_MessWertoptisch.Text)
+                         Pruefe(Dialog.iMW_akustisch(0) >= 300 AndAlso Dialog.iMW_akustisch(0) < 2000, "akustisch " & Dialog.iMW_akustisch(0))
+                         Pruefe(Dialog.iMW_optaku(0) = 2000 Xor Dialog.Fehler_optaku = 0, "Zufall " & Dialog.iMW_optaku(0) & "/" & Dialog.Fehler_optaku)
+                         Fenster.Invoke(Sub() Dialog.ButtonStart.PerformClick())
+                         Dim Kleinste = {Dialog.iMW_optisch(0), Dialog.iMW_akustisch(0), Dialog.iMW_optaku(0)}.Where(Function(Zeit) Zeit < 2000).Min()
+                         Gleich(Format(Kleinste / 1000, "0.### s"), Dialog.Label_Mingesamt.Text, "Minimum gesamt")
+                         Pruefe(Dialog.GroupBox_Gesamt.Visible, "kein Gesamtergebnis")
                      Finally
                          Fenster.BeginInvoke(New Action(Sub() Dialog.Close()))
                      End Try
