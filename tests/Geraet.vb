@@ -83,6 +83,20 @@ Module Geraet
         End Try
     End Sub
 
+    ' Öffnet die Druckvorschau über den Menüpunkt und wartet, bis die Seite gezeichnet ist.
+    Sub ZeigtDruckvorschau(ByVal Fenster As Main, ByVal Dokument As Drawing.Printing.PrintDocument, ByVal Menue As ToolStripItem)
+        Pruefe(Drawing.Printing.PrinterSettings.InstalledPrinters.Count > 0, "kein Drucker (CUPS) für die Druckvorschau")
+        Dim Seiten = 0
+        AddHandler Dokument.PrintPage, Sub() Seiten += 1
+        Fenster.BeginInvoke(New Action(Sub() Menue.PerformClick()))
+        Dim Vorschau As Form = Nothing
+        Pruefe(Warte(Function()
+                         Vorschau = Application.OpenForms.OfType(Of PrintPreviewDialog)().FirstOrDefault()
+                         Return Vorschau IsNot Nothing AndAlso Seiten > 0
+                     End Function, 10000), "keine Druckvorschau")
+        Fenster.Invoke(Sub() Vorschau.Close())
+    End Sub
+
     Function Sekunden(ByVal Anzeige As String) As Double
         Return Val(Anzeige.Replace(",", "."))
     End Function

@@ -33,6 +33,28 @@ Module GeraetTests
         Fenster.ReinerReaktionstestToolStripMenuItem.PerformClick()
     End Sub
 
+    ' Das MPU-Menü ist nur im Debug-Build (D) freigegeben; Tasten des Geräts färben die Formen.
+    Public Sub TestMpuTestFaerbtTastenUndPedale()
+        Dim Fenster = MainMitGeraet()
+        Fenster.MPUTestToolStripMenuItem.Enabled = True
+        Dim Dialog = Global.Reaktionstest.My.MyProject.Forms.MPUTest
+        ImDialog(Sub() Fenster.MPUTestToolStripMenuItem.PerformClick(),
+                 Sub()
+                     Try
+                         Pruefe(Warte(Function() Dialog.IsHandleCreated AndAlso Dialog.Visible, 5000), "MPUTest nicht offen")
+                         Fenster.Invoke(Sub() Dialog.GerätertestToolStripMenuItem.PerformClick())
+                         Pruefe(Warte(Function() Dialog.LabelHinweis.Text.StartsWith("Zum Testen der Hardware"), 3000), Dialog.LabelHinweis.Text)
+                         Pedal("rot")
+                         Pruefe(Warte(Function() Dialog.OvalShape7.FillColor = Color.Red AndAlso Dialog.OvalShape4.FillColor = Color.Red, 3000), "Rot nicht gezeigt")
+                         Pedal("gas")
+                         Pruefe(Warte(Function() Dialog.RectangleShape2.FillColor = Color.White, 3000), "Gas nicht gezeigt")
+                         Gleich(Color.Red, Dialog.OvalShape7.FillColor, "Rot bleibt")
+                     Finally
+                         Fenster.BeginInvoke(New Action(Sub() Dialog.Close()))
+                     End Try
+                 End Sub)
+    End Sub
+
 End Module
 
 Module Reaktionstest2Tests
@@ -65,6 +87,7 @@ Module Reaktionstest2Tests
                          Dim Kleinste = {Dialog.iMW_optisch(0), Dialog.iMW_akustisch(0), Dialog.iMW_optaku(0)}.Where(Function(Zeit) Zeit < 2000).Min()
                          Gleich(Format(Kleinste / 1000, "0.### s"), Dialog.Label_Mingesamt.Text, "Minimum gesamt")
                          Pruefe(Dialog.GroupBox_Gesamt.Visible, "kein Gesamtergebnis")
+                         ZeigtDruckvorschau(Fenster, Dialog.PrintDocument1, Dialog.DruckvorschauToolStripMenuItem)
                      Finally
                          Fenster.BeginInvoke(New Action(Sub() Dialog.Close()))
                      End Try
