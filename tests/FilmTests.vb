@@ -6,10 +6,15 @@ Module FilmTests
         Return Antwort.Trim().Replace(vbNullChar, "")
     End Function
 
-    Public Sub TestFilmLaeuftBeiGruenUndHaeltBeiErgebnis()
+    ' Eine leere Filmdatei genügt: der winmm-Stand-in zeigt kein Video.
+    Function FilmDatei() As String
         Dim Film = IO.Path.Combine(IO.Path.GetTempPath(), "film.mpg")
         IO.File.WriteAllText(Film, "")
-        MitKonfig("Film=" & Film & vbCrLf,
+        Return Film
+    End Function
+
+    Public Sub TestFilmLaeuftBeiGruenUndHaeltBeiErgebnis()
+        MitKonfig("Film=" & FilmDatei() & vbCrLf,
                   Sub(Datei)
                       Dim Fenster = MainMitGeraet()
                       Gleich("paused", FilmModus(), "Film nach dem Öffnen")

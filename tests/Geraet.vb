@@ -36,6 +36,7 @@ Module Geraet
 
     Function NeuesMain() As Main
         If Fenster IsNot Nothing Then Fenster.SerialPort1.Close()
+        Meldungen.Titel.Clear()     ' legt auch die Uhr an, die Meldungen schließt
         Global.Reaktionstest.My.MyProject.Forms.Main = Nothing
         Fenster = Global.Reaktionstest.My.MyProject.Forms.Main
         Fenster.Show()
