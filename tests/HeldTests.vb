@@ -1,9 +1,10 @@
 Module HeldTests
 
     ' Held-Menü und Neustart sind nur im Debug-Build (D) freigegeben. Bei Rot liegt das Hindernis
-    ' über dem Film, nach dem Bremsen ist es zu und das Ergebnis steht da.
+    ' (Transparenz aus der Config) über dem Film, nach dem Bremsen ist es zu und das Ergebnis steht
+    ' da, bis nach der Startzeit der Startbildschirm zurückkommt.
     Public Sub TestHeldZeigtHindernisBisZumErgebnis()
-        MitKonfig("Film=" & FilmDatei() & vbCrLf,
+        MitKonfig("Film=" & FilmDatei() & vbCrLf & "Transparenz = 40" & vbCrLf & "Startzeit = 1",
                   Sub(Datei)
                       Dim Fenster = MainMitGeraet()
                       Fenster.HeldToolStripMenuItem.Enabled = True
@@ -13,13 +14,50 @@ Module HeldTests
                       Warte(Function() False, 300)
                       Pedal("taster")
                       Pruefe(Warte(Function() Global.Reaktionstest.My.MyProject.Forms.HindernisOpacity.Visible, 7000), "kein Hindernis bei Rot")
+                      Gleich(0.4, Math.Round(Global.Reaktionstest.My.MyProject.Forms.HindernisOpacity.Opacity, 2), "Transparenz")
                       Warte(Function() False, 300)
                       Pedal("bremse", 200)
                       Pedal("bremse los")
                       Pruefe(Warte(Function() Fenster.pan_Auswertung_Held.Visible, 3000), "kein Ergebnis")
                       Pruefe(Not Global.Reaktionstest.My.MyProject.Forms.HindernisOpacity.Visible, "Hindernis bleibt offen")
                       Pruefe(Fenster.lbl_Held_Reaktionszeit_Wert.Text.EndsWith(" s"), Fenster.lbl_Held_Reaktionszeit_Wert.Text)
+                      Pruefe(Warte(Function() Not Fenster.pan_Auswertung_Held.Visible, 2500), "kein Startbildschirm nach 1 s")
                   End Sub)
+    End Sub
+
+    ' Im Held-Test gibt es Englisch; die Einstellungen weisen eine Transparenz über 100 ab (Vorgabe
+    ' 50) und geben die neue erst mit OK an Main.
+    Public Sub TestHeldEinstellungenEnglischUndTransparenz()
+        Environment.SetEnvironmentVariable("REAKTIONSTEST_ARDUINO", Nothing)
+        Dim Fenster = NeuesMain()
+        Fenster.HeldToolStripMenuItem.Enabled = True
+        Fenster.HeldToolStripMenuItem.PerformClick()
+        Fenster.EnglischToolStripMenuItem.PerformClick()
+        Gleich("Settings ...", Fenster.EinstellungenToolStripMenuItem1.Text, "Menü")
+        ' Ein frisches Fenster wie nach einem Programmstart: das im normalen Test geöffnete hat die
+        ' Felder für Startzeit und Transparenz gesperrt, und der Held-Zweig gibt sie nicht frei.
+        Global.Reaktionstest.My.MyProject.Forms.Einstellungen = Nothing
+        Dim Dialog = Global.Reaktionstest.My.MyProject.Forms.Einstellungen
+        ImDialog(Sub() Fenster.EinstellungenToolStripMenuItem1.PerformClick(),
+                 Sub()
+                     Try
+                         Pruefe(Warte(Function() Dialog.IsHandleCreated AndAlso Dialog.Visible, 5000), "Einstellungen nicht offen")
+                         Pruefe(Warte(Function() Dialog.ButtonAbbrechen.Text = "Cancel", 3000), Dialog.ButtonAbbrechen.Text)
+                         For Each Eingabe In {"150", "40"}
+                             Fenster.Invoke(Sub()
+                                                Dialog.txt_Transparenz.Focus()
+                                                Dialog.txt_Transparenz.Text = Eingabe
+                                                Dialog.ButtonOK.Focus()
+                                            End Sub)
+                             Gleich(If(Eingabe = "150", "50", "40"), Dialog.txt_Transparenz.Text, "Transparenz aus " & Eingabe)
+                         Next
+                         Gleich(50, Global.Reaktionstest.Main.HindernisTransparenz, "vor OK")
+                         Fenster.Invoke(Sub() Dialog.ButtonOK.PerformClick())
+                     Finally
+                         Fenster.BeginInvoke(New Action(Sub() Dialog.Close()))
+                     End Try
+                 End Sub)
+        Gleich(40, Global.Reaktionstest.Main.HindernisTransparenz, "nach OK")
     End Sub
 
     ' Ohne Gerät wird der Held-Test zur Demo: K startet, B vor Rot ist ein Fehler, nach 500 Takten
