@@ -15,6 +15,9 @@ Module WegberechnungTests
                          Gleich(Format(50 * Reaktion / 3600, "sR = 0.0 m"), Dialog.LabelReaktionswegm.Text, "Reaktionsweg")
                          Gleich(Format(50 * Umsetzung / 3600, "sU = 0.0 m"), Dialog.LabelUmsetzwegm.Text, "Umsetzweg")
                          Pruefe(Dialog.LabelAnhaltewegm.Text.StartsWith("sAH = "), Dialog.LabelAnhaltewegm.Text)
+                         ' Ein Klick auf einen Wert erklärt ihn in einer Meldung.
+                         Fenster.Invoke(Sub() GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Dialog.LabelAnhaltewegm, {EventArgs.Empty}))
+                         Pruefe(Meldungen.Titel.Contains("Anhaltezeit/Anhalteweg"), "keine Hilfe zum Anhalteweg")
                          ZeigtDruckvorschau(Fenster, Dialog.PrintDocument1, Dialog.DruckvorschauToolStripMenuItem)
                      Finally
                          Fenster.BeginInvoke(New Action(Sub() Dialog.Close()))
