@@ -58,4 +58,35 @@ Module WegberechnungTests
                       End Sub)
     End Sub
 
+    ' Drucken geht über den Druckdialog (OK) an den PDF-Drucker; dazu die Hilfe aus dem Menü.
+    Public Sub TestAuswertungDrucktUndZeigtHilfe()
+        Dim Fenster = MainMitGeraet()
+        NormalerTest(Fenster)
+        Dim Dialog = Global.Reaktionstest.My.MyProject.Forms.Auswertung
+        Dim Hilfe = Global.Reaktionstest.My.MyProject.Forms.Hilfe  ' My.Forms gilt je Thread
+        ImDialog(Sub() Fenster.ButtonAuswertung.PerformClick(),
+                 Sub()
+                     Try
+                         Pruefe(Warte(Function() Dialog.IsHandleCreated AndAlso Dialog.Visible, 5000), "Auswertung nicht offen")
+                         Fenster.Invoke(Sub() Dialog.HilfeToolStripMenuItem.PerformClick())
+                         Pruefe(Hilfe.Visible, "keine Hilfe aus der Auswertung")
+                         Dim Seiten = 0, Ende = 0
+                         AddHandler Dialog.PrintDocument1.PrintPage, Sub() Seiten += 1
+                         AddHandler Dialog.PrintDocument1.EndPrint, Sub() Ende += 1
+                         Fenster.BeginInvoke(New Action(Sub() Dialog.DruckenToolStripMenuItem1.PerformClick()))
+                         Dim Druckdialog As Form = Nothing
+                         Pruefe(Warte(Function()
+                                          Druckdialog = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.GetType().Name = "DialogForm")
+                                          Return Druckdialog IsNot Nothing
+                                      End Function, 5000), "kein Druckdialog")
+                         Fenster.Invoke(Sub() Druckdialog.DialogResult = DialogResult.OK)
+                         Pruefe(Warte(Function() Ende > 0, 10000), "nicht gedruckt")
+                         Gleich(1, Seiten, "gedruckte Seiten")
+                     Finally
+                         Fenster.BeginInvoke(New Action(Sub() Dialog.Close()))
+                     End Try
+                     Hilfe.Close()
+    End Sub)
+    End Sub
+
 End Module
