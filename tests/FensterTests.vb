@@ -4,15 +4,10 @@ Module FensterTests
     Public Sub TestInfoUndHilfeAusDemMenue()
         Dim Fenster = NeuesMain()
         Dim Dialog = Global.Reaktionstest.My.MyProject.Forms.AboutBox1
-        ImDialog(Sub() Fenster.InfoToolStripMenuItem1.PerformClick(),
+        ImDialog(Dialog, Sub() Fenster.InfoToolStripMenuItem1.PerformClick(),
                  Sub()
-                     Try
-                         Pruefe(Warte(Function() Dialog.IsHandleCreated AndAlso Dialog.Visible, 5000), "Info nicht offen")
-                         Warte(Function() Dialog.LabelVersion.Text.StartsWith("Version:"), 3000)
-                         Gleich("Version: 1.0.0.0", Dialog.LabelVersion.Text, "Version")
-                     Finally
-                         Fenster.BeginInvoke(New Action(Sub() Dialog.Close()))
-                     End Try
+                     Warte(Function() Dialog.LabelVersion.Text.StartsWith("Version:"), 3000)
+                     Gleich("Version: 1.0.0.0", Dialog.LabelVersion.Text, "Version")
                  End Sub)
         Fenster.HilfeToolStripMenuItem.PerformClick()
         Dim Hilfe = Global.Reaktionstest.My.MyProject.Forms.Hilfe
@@ -27,9 +22,8 @@ Module FensterTests
         Global.Reaktionstest.Main.PfadFilm = "film.mpg"
         Dim Dialog = Global.Reaktionstest.My.MyProject.Forms.Einstellungen
         For Each OK In {False, True}
-            ImDialog(Sub() Fenster.EinstellungenToolStripMenuItem1.PerformClick(),
+            ImDialog(Dialog, Sub() Fenster.EinstellungenToolStripMenuItem1.PerformClick(),
                      Sub()
-                         Pruefe(Warte(Function() Dialog.IsHandleCreated AndAlso Dialog.Visible, 5000), "Einstellungen nicht offen")
                          Fenster.Invoke(Sub()
                                             Dialog.RadioButton3.PerformClick()
                                             If OK Then Dialog.ButtonOK.PerformClick() Else Dialog.ButtonAbbrechen.PerformClick()

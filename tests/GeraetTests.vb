@@ -38,20 +38,15 @@ Module GeraetTests
         Dim Fenster = MainMitGeraet()
         Fenster.MPUTestToolStripMenuItem.Enabled = True
         Dim Dialog = Global.Reaktionstest.My.MyProject.Forms.MPUTest
-        ImDialog(Sub() Fenster.MPUTestToolStripMenuItem.PerformClick(),
+        ImDialog(Dialog, Sub() Fenster.MPUTestToolStripMenuItem.PerformClick(),
                  Sub()
-                     Try
-                         Pruefe(Warte(Function() Dialog.IsHandleCreated AndAlso Dialog.Visible, 5000), "MPUTest nicht offen")
-                         Fenster.Invoke(Sub() Dialog.GerätertestToolStripMenuItem.PerformClick())
-                         Pruefe(Warte(Function() Dialog.LabelHinweis.Text.StartsWith("Zum Testen der Hardware"), 3000), Dialog.LabelHinweis.Text)
-                         Pedal("rot")
-                         Pruefe(Warte(Function() Dialog.OvalShape7.FillColor = Color.Red AndAlso Dialog.OvalShape4.FillColor = Color.Red, 3000), "Rot nicht gezeigt")
-                         Pedal("gas")
-                         Pruefe(Warte(Function() Dialog.RectangleShape2.FillColor = Color.White, 3000), "Gas nicht gezeigt")
-                         Gleich(Color.Red, Dialog.OvalShape7.FillColor, "Rot bleibt")
-                     Finally
-                         Fenster.BeginInvoke(New Action(Sub() Dialog.Close()))
-                     End Try
+                     Fenster.Invoke(Sub() Dialog.GerätertestToolStripMenuItem.PerformClick())
+                     Pruefe(Warte(Function() Dialog.LabelHinweis.Text.StartsWith("Zum Testen der Hardware"), 3000), Dialog.LabelHinweis.Text)
+                     Pedal("rot")
+                     Pruefe(Warte(Function() Dialog.OvalShape7.FillColor = Color.Red AndAlso Dialog.OvalShape4.FillColor = Color.Red, 3000), "Rot nicht gezeigt")
+                     Pedal("gas")
+                     Pruefe(Warte(Function() Dialog.RectangleShape2.FillColor = Color.White, 3000), "Gas nicht gezeigt")
+                     Gleich(Color.Red, Dialog.OvalShape7.FillColor, "Rot bleibt")
                  End Sub)
     End Sub
 
@@ -64,33 +59,28 @@ Module Reaktionstest2Tests
     Public Sub TestZweiterTestLaeuftBisZumGesamtergebnis()
         Dim Fenster = MainMitGeraet()
         Dim Dialog = Global.Reaktionstest.My.MyProject.Forms.Reaktionstest2
-        ImDialog(Sub() Fenster.Reaktionstest2ToolStripMenuItem.PerformClick(),
+        ImDialog(Dialog, Sub() Fenster.Reaktionstest2ToolStripMenuItem.PerformClick(),
                  Sub()
-                     Try
-                         Pruefe(Warte(Function() Dialog.IsHandleCreated AndAlso Dialog.Visible, 5000), "Reaktionstest2 nicht offen")
-                         For Each Naechster In {Global.Reaktionstest.Main.Tests.Akustisch, Global.Reaktionstest.Main.Tests.Zufall, Global.Reaktionstest.Main.Tests.Ende}
-                             Fenster.Invoke(Sub() Dialog.ButtonStart.PerformClick())
-                             Pruefe(WarteAufCode(56, 3000), "kein Start vor " & Naechster.ToString())
-                             Pedal("gas", 100)
-                             Pedal("gas los")
-                             Pruefe(WarteAufCode(58, 7000), "kein Signal vor " & Naechster.ToString())
-                             Warte(Function() False, 300)
-                             Pedal("bremse", 200)
-                             Pedal("bremse los")
-                             Pruefe(Warte(Function() Dialog.aktTest = Naechster, 3000), "nicht weiter zu " & Naechster.ToString() & ": " & Dialog.LabelHinweis.Text)
-                         Next
-                         Pruefe(Dialog.iMW_optisch(0) >= 300 AndAlso Dialog.iMW_optisch(0) < 2000, "optisch " & Dialog.iMW_optisch(0))
-                         Pruefe(Dialog.Label_MessWertoptisch.Text.Contains("1:  0"), Dialog.Label_MessWertoptisch.Text)
-                         Pruefe(Dialog.iMW_akustisch(0) >= 300 AndAlso Dialog.iMW_akustisch(0) < 2000, "akustisch " & Dialog.iMW_akustisch(0))
-                         Pruefe(Dialog.iMW_optaku(0) = 2000 Xor Dialog.Fehler_optaku = 0, "Zufall " & Dialog.iMW_optaku(0) & "/" & Dialog.Fehler_optaku)
+                     For Each Naechster In {Global.Reaktionstest.Main.Tests.Akustisch, Global.Reaktionstest.Main.Tests.Zufall, Global.Reaktionstest.Main.Tests.Ende}
                          Fenster.Invoke(Sub() Dialog.ButtonStart.PerformClick())
-                         Dim Kleinste = {Dialog.iMW_optisch(0), Dialog.iMW_akustisch(0), Dialog.iMW_optaku(0)}.Where(Function(Zeit) Zeit < 2000).Min()
-                         Gleich(Format(Kleinste / 1000, "0.### s"), Dialog.Label_Mingesamt.Text, "Minimum gesamt")
-                         Pruefe(Dialog.GroupBox_Gesamt.Visible, "kein Gesamtergebnis")
-                         ZeigtDruckvorschau(Fenster, Dialog.PrintDocument1, Dialog.DruckvorschauToolStripMenuItem)
-                     Finally
-                         Fenster.BeginInvoke(New Action(Sub() Dialog.Close()))
-                     End Try
+                         Pruefe(WarteAufCode(56, 3000), "kein Start vor " & Naechster.ToString())
+                         Pedal("gas", 100)
+                         Pedal("gas los")
+                         Pruefe(WarteAufCode(58, 7000), "kein Signal vor " & Naechster.ToString())
+                         Warte(Function() False, 300)
+                         Pedal("bremse", 200)
+                         Pedal("bremse los")
+                         Pruefe(Warte(Function() Dialog.aktTest = Naechster, 3000), "nicht weiter zu " & Naechster.ToString() & ": " & Dialog.LabelHinweis.Text)
+                     Next
+                     Pruefe(Dialog.iMW_optisch(0) >= 300 AndAlso Dialog.iMW_optisch(0) < 2000, "optisch " & Dialog.iMW_optisch(0))
+                     Pruefe(Dialog.Label_MessWertoptisch.Text.Contains("1:  0"), Dialog.Label_MessWertoptisch.Text)
+                     Pruefe(Dialog.iMW_akustisch(0) >= 300 AndAlso Dialog.iMW_akustisch(0) < 2000, "akustisch " & Dialog.iMW_akustisch(0))
+                     Pruefe(Dialog.iMW_optaku(0) = 2000 Xor Dialog.Fehler_optaku = 0, "Zufall " & Dialog.iMW_optaku(0) & "/" & Dialog.Fehler_optaku)
+                     Fenster.Invoke(Sub() Dialog.ButtonStart.PerformClick())
+                     Dim Kleinste = {Dialog.iMW_optisch(0), Dialog.iMW_akustisch(0), Dialog.iMW_optaku(0)}.Where(Function(Zeit) Zeit < 2000).Min()
+                     Gleich(Format(Kleinste / 1000, "0.### s"), Dialog.Label_Mingesamt.Text, "Minimum gesamt")
+                     Pruefe(Dialog.GroupBox_Gesamt.Visible, "kein Gesamtergebnis")
+                     ZeigtDruckvorschau(Fenster, Dialog.PrintDocument1, Dialog.DruckvorschauToolStripMenuItem)
                  End Sub)
     End Sub
 

@@ -38,24 +38,19 @@ Module HeldTests
         ' Felder für Startzeit und Transparenz gesperrt, und der Held-Zweig gibt sie nicht frei.
         Global.Reaktionstest.My.MyProject.Forms.Einstellungen = Nothing
         Dim Dialog = Global.Reaktionstest.My.MyProject.Forms.Einstellungen
-        ImDialog(Sub() Fenster.EinstellungenToolStripMenuItem1.PerformClick(),
+        ImDialog(Dialog, Sub() Fenster.EinstellungenToolStripMenuItem1.PerformClick(),
                  Sub()
-                     Try
-                         Pruefe(Warte(Function() Dialog.IsHandleCreated AndAlso Dialog.Visible, 5000), "Einstellungen nicht offen")
-                         Pruefe(Warte(Function() Dialog.ButtonAbbrechen.Text = "Cancel", 3000), Dialog.ButtonAbbrechen.Text)
-                         For Each Eingabe In {"150", "40"}
-                             Fenster.Invoke(Sub()
-                                                Dialog.txt_Transparenz.Focus()
-                                                Dialog.txt_Transparenz.Text = Eingabe
-                                                Dialog.ButtonOK.Focus()
-                                            End Sub)
-                             Gleich(If(Eingabe = "150", "50", "40"), Dialog.txt_Transparenz.Text, "Transparenz aus " & Eingabe)
-                         Next
-                         Gleich(50, Global.Reaktionstest.Main.HindernisTransparenz, "vor OK")
-                         Fenster.Invoke(Sub() Dialog.ButtonOK.PerformClick())
-                     Finally
-                         Fenster.BeginInvoke(New Action(Sub() Dialog.Close()))
-                     End Try
+                     Pruefe(Warte(Function() Dialog.ButtonAbbrechen.Text = "Cancel", 3000), Dialog.ButtonAbbrechen.Text)
+                     For Each Eingabe In {"150", "40"}
+                         Fenster.Invoke(Sub()
+                                            Dialog.txt_Transparenz.Focus()
+                                            Dialog.txt_Transparenz.Text = Eingabe
+                                            Dialog.ButtonOK.Focus()
+                                        End Sub)
+                         Gleich(If(Eingabe = "150", "50", "40"), Dialog.txt_Transparenz.Text, "Transparenz aus " & Eingabe)
+                     Next
+                     Gleich(50, Global.Reaktionstest.Main.HindernisTransparenz, "vor OK")
+                     Fenster.Invoke(Sub() Dialog.ButtonOK.PerformClick())
                  End Sub)
         Gleich(40, Global.Reaktionstest.Main.HindernisTransparenz, "nach OK")
     End Sub

@@ -44,14 +44,17 @@ Module Runner
     End Function
 
     ' Öffnet einen modalen Dialog auf dem Oberflächen-Thread; der Ablauf läuft derweil auf einem
-    ' Arbeiter-Thread und schließt den Dialog am Ende.
-    Sub ImDialog(ByVal Oeffnen As Action, ByVal Ablauf As Action)
+    ' Arbeiter-Thread, sobald der Dialog zu sehen ist, und der Dialog wird am Ende geschlossen.
+    Sub ImDialog(ByVal Dialog As Form, ByVal Oeffnen As Action, ByVal Ablauf As Action)
         Dim Fehler As Exception = Nothing
         Dim Arbeiter As New Threading.Thread(Sub()
                                                  Try
+                                                     Pruefe(Warte(Function() Dialog.IsHandleCreated AndAlso Dialog.Visible, 5000), Dialog.Name & " nicht offen")
                                                      Ablauf()
                                                  Catch ex As Exception
                                                      Fehler = ex
+                                                 Finally
+                                                     If Dialog.IsHandleCreated AndAlso Dialog.Visible Then Dialog.BeginInvoke(New Action(AddressOf Dialog.Close))
                                                  End Try
                                              End Sub)
         Arbeiter.Start()
