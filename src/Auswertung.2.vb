@@ -1,4 +1,4 @@
-' Computes and shows a vehicle's stopping time and distance from a chosen vehicle type, speed and
+﻿' Computes and shows a vehicle's stopping time and distance from a chosen vehicle type, speed and
 ' deceleration level, combined with the reaction and transfer times held on Main. On load the form
 ' places itself, reads the config file through ConfigLesen, fills the selection boxes and runs
 ' fVerzoegerung, Rechnen and Anzeige. Each later change to speed, vehicle type or deceleration
@@ -262,9 +262,9 @@ Partial Public Class Auswertung
         LabelAnhaltewegm.Text = Format(Anhalteweg, "sAH = 0.0 m")
     End Sub
     ''' <summary>
-    ''' Checks the typed speed once the box loses focus. Text that CInt cannot convert, such as a
-    ''' number with the km/h suffix left in it, becomes 50, and a value above VMAX or not above VMIN
-    ''' becomes VMAX.
+    ''' Checks the typed speed once the box loses focus. The km/h suffix is dropped first, text that
+    ''' CInt still cannot convert becomes 50, a value above VMAX becomes VMAX and one not above VMIN
+    ''' becomes 1.
     ''' </summary>
     Private Sub TextBoxGeschwindigkeit_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBoxGeschwindigkeit.LostFocus
         ' Geschwindigkeit wurde eingegeben
@@ -272,14 +272,14 @@ Partial Public Class Auswertung
         ' 200712 Fehlerabfangen
 
         Try
-            Geschwindigkeit = CInt(TextBoxGeschwindigkeit.Text)
+            Geschwindigkeit = CInt(Replace(TextBoxGeschwindigkeit.Text, "km/h", ""))
         Catch
             Geschwindigkeit = 50
         End Try
 
-        If (Geschwindigkeit > VMAX) Or (Geschwindigkeit <= VMIN) Then
+        If (Geschwindigkeit > VMAX) Then
             Geschwindigkeit = VMAX
-        ElseIf (Geschwindigkeit > VMAX) Or (Geschwindigkeit <= VMIN) Then
+        ElseIf (Geschwindigkeit <= VMIN) Then
             Geschwindigkeit = 1
         End If
         ' The corrected value is written back with its unit and passed to the slider before the

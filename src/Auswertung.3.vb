@@ -44,8 +44,9 @@ Partial Public Class Auswertung
             nYSchritte = niik
             Ymax = Wmax
         Else
-            ' This branch calls no Rechnen before reading them, so Anhaltezeit and Anhalteweg are
-            ' taken from the last calculation.
+            ' An earlier paint leaves other speeds' values behind, so the axes are sized from a
+            ' calculation at the current speed.
+            Rechnen(Geschwindigkeit)
             Waymax = Anhaltezeit
             XSchritte = Schritte(0, Waymax)
             nXSchritte = niik
@@ -394,6 +395,9 @@ Partial Public Class Auswertung
         End If
 
         StiftDiagr.Dispose()
+        Balkenfuellung.Dispose()
+        Schrift.Dispose()
+        strFormat.Dispose()
 
     End Sub
 

@@ -362,8 +362,11 @@ Partial Public Class Auswertung
             P2.Y = (R_OBEN + ((Ymax * RyScale))) - 2
             e.Graphics.DrawLine(objPen, P1, P2)     'Steigung Anhalteweg
 
-            objPen.Dispose()
         End If
+        objPen.Dispose()
+        Fnt.Dispose()
+        sf.Dispose()
+        objBrush.Dispose()
     End Sub
 
 End Class

@@ -80,6 +80,7 @@ Partial Public Class Auswertung
         Me.PictureBoxRahmen.DrawToBitmap(ausgabe_bmp1, Me.PictureBoxRahmen.ClientRectangle)
         Dim ausgabe_rahmen_grafik1_pos As New System.Drawing.Rectangle(30, 100, 120, 80)
         g.DrawImage(ausgabe_bmp1, ausgabe_rahmen_grafik1_pos)
+        ausgabe_bmp1.Dispose()
 
         'Ausgabe_Bild rechter_unterer_Rechteck
         Dim ausgabe_bmp2 As Bitmap = New Bitmap(Me.PictureBoxRahmen1.ClientSize.Width, Me.PictureBoxRahmen1.ClientSize.Height)
@@ -87,6 +88,7 @@ Partial Public Class Auswertung
         Me.PictureBoxRahmen1.DrawToBitmap(ausgabe_bmp2, Me.PictureBoxRahmen1.ClientRectangle)
         Dim ausgabe_rahmen_grafik2_pos As New System.Drawing.Rectangle(30, 190, 120, 80)
         g.DrawImage(ausgabe_bmp2, ausgabe_rahmen_grafik2_pos)
+        ausgabe_bmp2.Dispose()
 
         'Ausgabe Logo
         Dim ausgabe_logo_grafik As System.Drawing.Image = Me.PictureBoxLogo.BackgroundImage()
@@ -96,7 +98,7 @@ Partial Public Class Auswertung
         g.DrawImage(ausgabe_logo_grafik, ausgabe_logo_pos)
 
         'Ausgabe Veranstalter
-        g.DrawString(String.Format(Benutzer), _
+        g.DrawString(Benutzer, _
                      New Font("arial", 12), Brushes.Black, New Point(20, 280))
 
         'Achtung: Hier findet keine Invalidation statt, wenn noch etwas in die pictureboxen 1 und 2 hinzugeschrieben ist, geht es im Bildschirm verlustig. Simulations- oder Bildschirmgrafiken gehen

@@ -16,12 +16,23 @@ Module WegberechnungTests
                      ' Ein Klick auf einen Wert erklärt ihn in einer Meldung.
                      Fenster.Invoke(Sub() GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Dialog.LabelAnhaltewegm, {EventArgs.Empty}))
                      Pruefe(Meldungen.Titel.Contains("Anhaltezeit/Anhalteweg"), "keine Hilfe zum Anhalteweg")
+                     ' Die Weg-Zeit-Kurve behält ihren Maßstab, wenn nur sie neu gezeichnet wird.
+                     Dim Ymax = GetType(Global.Reaktionstest.Auswertung).GetField("Ymax", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                     Dim Massstab As Object() = Fenster.Invoke(Function()
+                                                                   Dialog.Button3.PerformClick()
+                                                                   Dialog.PictureBoxRahmen.Refresh()
+                                                                   Dialog.PictureBoxRahmen1.Refresh()
+                                                                   Dim Erst = Ymax.GetValue(Dialog)
+                                                                   Dialog.PictureBoxRahmen1.Refresh()
+                                                                   Return New Object() {Erst, Ymax.GetValue(Dialog)}
+                                                               End Function)
+                     Gleich(Massstab(0), Massstab(1), "Maßstab beim Neuzeichnen")
                      ZeigtDruckvorschau(Fenster, Dialog.PrintDocument1, Dialog.DruckvorschauToolStripMenuItem)
                  End Sub)
     End Sub
 
-    ' LKW (Index 10: 4,5 m/s²); unlesbare Geschwindigkeit wird 50, zu hohe 200 (VMAX); beim
-    ' Schließen werden die geänderten Werte in die Config geschrieben.
+    ' LKW (Index 10: 4,5 m/s²); unlesbare Geschwindigkeit wird 50, 0 wird 1, zu hohe 200 (VMAX),
+    ' ohne Änderung bleibt sie; beim Schließen werden die geänderten Werte in die Config geschrieben.
     Public Sub TestAuswertungLkwUndFalscheGeschwindigkeit()
         MitKonfig("", Sub(Datei)
                           Dim Fenster = MainMitGeraet()
@@ -33,13 +44,13 @@ Module WegberechnungTests
                                        Fenster.Invoke(Sub() Dialog.ComboBoxFahzeugart.SelectedIndex = 1)
                                        Gleich(Format(4.5, "0.# m/s²"), Dialog.LabelVerzoegerungWert.Text, "Verzögerung LKW")
                                        Gleich(Format(50 * 50 / 4.5 / 25.92, "sB = 0.0 m"), Dialog.LabelBremswegm.Text, "Bremsweg LKW")
-                                       For Each Eingabe In {"schnell", "500"}
+                                       For Each Eingabe In {"schnell", "0", "500", Nothing}
                                            Fenster.Invoke(Sub()
                                                               Dialog.TextBoxGeschwindigkeit.Focus()
-                                                              Dialog.TextBoxGeschwindigkeit.Text = Eingabe
+                                                              If Eingabe IsNot Nothing Then Dialog.TextBoxGeschwindigkeit.Text = Eingabe
                                                               Dialog.ButtonZurück.Focus()
                                                           End Sub)
-                                           Gleich(If(Eingabe = "500", "200 km/h", "50 km/h"), Dialog.TextBoxGeschwindigkeit.Text, "Geschwindigkeit aus " & Eingabe)
+                                           Gleich(If(Eingabe = "schnell", "50 km/h", If(Eingabe = "0", "1 km/h", "200 km/h")), Dialog.TextBoxGeschwindigkeit.Text, "Geschwindigkeit aus " & Eingabe)
                                        Next
                                        Gleich(Format(200 * 200 / 4.5 / 25.92, "sB = 0.0 m"), Dialog.LabelBremswegm.Text, "Bremsweg bei 200")
                                    End Sub)
