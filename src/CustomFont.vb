@@ -20,12 +20,12 @@ Module CustomFont
 
             _pfc = New Drawing.Text.PrivateFontCollection
 
-            ' The bytes are copied to unmanaged memory for AddMemoryFont and freed right after;
-            ' since _pfc is created first, a failed load is not retried.
+            ' The bytes are copied to unmanaged memory for AddMemoryFont, which stays allocated as
+            ' long as the collection may draw with the font; since _pfc is created first, a failed
+            ' load is not retried.
             Dim pointerFont As IntPtr = System.Runtime.InteropServices.Marshal.AllocCoTaskMem(My.Resources.TypeType___TT_Backwards_Sans_Bold.Length)
             System.Runtime.InteropServices.Marshal.Copy(My.Resources.TypeType___TT_Backwards_Sans_Bold, 0, pointerFont, My.Resources.TypeType___TT_Backwards_Sans_Bold.Length)
             _pfc.AddMemoryFont(pointerFont, My.Resources.TypeType___TT_Backwards_Sans_Bold.Length)
-            System.Runtime.InteropServices.Marshal.FreeCoTaskMem(pointerFont)
 
         Catch ex As Exception
             'do nothing

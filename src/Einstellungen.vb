@@ -77,20 +77,23 @@ Public Class Einstellungen
     End Sub
     ' OK wird gedrückt
     Private Sub ButtonOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonOK.Click
-        ' Every working field is written back, whichever panel was enabled.
+        ' Only the working fields that Load filled for the current mode are written back.
         Main.Zoom = Zoom_Ein                                        ' Wert an Hauptprogramm
         Main.glHindernis(Zoom_Ein)                                   ' Größe Hindernis
-        If Main.ZeitStartbildschirmRetten > 0 Then
-            Main.ZeitStartbildschirmRetten = StartbildschirmZeit
+        If Main.SondertestHeld = True Then
+            If Main.ZeitStartbildschirmRetten > 0 Then
+                Main.ZeitStartbildschirmRetten = StartbildschirmZeit
+            Else
+                Main.ZeitStartbildschirm = StartbildschirmZeit
+            End If
+            Main.HindernisTransparenz = TransparenzHindernis
         Else
-            Main.ZeitStartbildschirm = StartbildschirmZeit
-        End If
-        Main.HindernisTransparenz = TransparenzHindernis
-        Main.FilmFillFlag = FilmFillFlag
-        ' Choosing no film clears the stored film path, so switching back to a film requires
-        ' choosing the file again.
-        If Main.FilmFillFlag = 2 Then
-            Main.PfadFilm = ""       ' Wenn ohne Film, dann Pfad zum Film löschen.
+            Main.FilmFillFlag = FilmFillFlag
+            ' Choosing no film clears the stored film path, so switching back to a film requires
+            ' choosing the file again.
+            If Main.FilmFillFlag = 2 Then
+                Main.PfadFilm = ""       ' Wenn ohne Film, dann Pfad zum Film löschen.
+            End If
         End If
 
         Me.Close()
@@ -126,9 +129,8 @@ Public Class Einstellungen
         If Not Integer.TryParse(txt_ZeitStartbildschirm.Text, StartbildschirmZeit) Then  ' Wert in Arbeitsvariable
             StartbildschirmZeit = Main.DEFAULT_STARTZEIT
         End If
-        ' This accepts 0..60, while Load accepts 1..60, so a 0 typed here is kept until the dialog
-        ' is opened again.
-        If StartbildschirmZeit < 0 Or StartbildschirmZeit > 60 Then
+        ' Like Load, this accepts 1..60.
+        If StartbildschirmZeit < 1 Or StartbildschirmZeit > 60 Then
             StartbildschirmZeit = Main.DEFAULT_STARTZEIT
         End If
         ' Writing the value back shows the user the value that was actually accepted, such as the

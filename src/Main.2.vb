@@ -485,6 +485,7 @@ Partial Public Class Main
                             COMFehler(0) = My.Computer.Ports.SerialPortNames.Item(cntcomPort)
                             FehlerZeiger = 1
                         Else
+                            If FehlerZeiger > UBound(COMFehler) Then ReDim Preserve COMFehler(FehlerZeiger)
                             COMFehler(FehlerZeiger) = My.Computer.Ports.SerialPortNames.Item(cntcomPort)
                             FehlerZeiger = FehlerZeiger + 1
                         End If
@@ -533,6 +534,7 @@ Partial Public Class Main
                         COMFehler(0) = PortName
                         FehlerZeiger = 1
                     Else
+                        If FehlerZeiger > UBound(COMFehler) Then ReDim Preserve COMFehler(FehlerZeiger)
                         COMFehler(FehlerZeiger) = PortName
                         FehlerZeiger = FehlerZeiger + 1
                     End If
@@ -556,6 +558,7 @@ Partial Public Class Main
                 COMFehler(0) = PortName
                 FehlerZeiger = 1
             Else
+                If FehlerZeiger > UBound(COMFehler) Then ReDim Preserve COMFehler(FehlerZeiger)
                 COMFehler(FehlerZeiger) = PortName
                 FehlerZeiger = FehlerZeiger + 1
             End If
@@ -609,7 +612,7 @@ Partial Public Class Main
 
         For Each COMPort As String In My.Computer.Ports.SerialPortNames
 
-            If InStr(COMPort, PortID, CompareMethod.Text) Then
+            If StrComp(COMPort, PortID, CompareMethod.Text) = 0 Then
                 Me.cbSerialPortNames.Items.Add(COMPort + " " + PortBeschreibung)
             Else
                 Me.cbSerialPortNames.Items.Add(COMPort)
@@ -718,16 +721,17 @@ Partial Public Class Main
         Catch ex As Exception
             ArduinoAntwort = 0
         End Try
-        ' DataReceived runs on a worker thread, so Invoke runs ausgabe on the UI thread and waits
-        ' until it returns.
-        Me.Invoke(New EventHandler(AddressOf ausgabe))
+        ' DataReceived runs on a worker thread, so BeginInvoke hands the line to ausgabe on the UI
+        ' thread without waiting, as a Close of the port there waits for this thread.
+        Me.BeginInvoke(New EventHandler(AddressOf ausgabe), ArduinoAntwort, EventArgs.Empty)
 
     End Sub
 
     ''' <summary>
-    ''' Runs on the UI thread and hands the line just read (ArduinoAntwort) to Lesen.
+    ''' Runs on the UI thread and hands the line read (passed as sender) to Lesen.
     ''' </summary>
     Private Sub ausgabe(ByVal sender As Object, ByVal e As EventArgs)
+        ArduinoAntwort = sender
         Lesen()
     End Sub
 End Class

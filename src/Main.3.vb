@@ -1,6 +1,6 @@
 ' Drives the reaction-test screen from numeric messages that pedal hardware sends over a serial
 ' port. Lesen converts the latest reply text into a number. When TestZeiten says a value is
-' expected, it first consumes that number as a measured time or firmware version. It then
+' expected, it consumes that number as a measured time or firmware version. Otherwise it
 ' dispatches the number through a Select Case to WartenStart and the related status methods for
 ' the normal, hero and reaction-only modes. WartenStart turns a status into traffic-light images,
 ' hint text, button state and MCI commands that pause, resume or restart the background movie.
@@ -12,10 +12,11 @@ Partial Public Class Main
     ''' <summary>
     ''' Handles one reply from the device. ArduinoAntwort is converted implicitly to Integer, so
     ''' text that is not a number throws here. The first block consumes the value as data when
-    ''' TestZeiten expects it, and the same value then still passes through the Select Case below.
+    ''' TestZeiten expects it; only a value that was not data passes through the Select Case below.
     ''' </summary>
     Private Sub Lesen()
         Dim Takt As Integer = ArduinoAntwort
+        Dim Daten As Boolean = TestZeiten <> 0
 
         If TestZeiten = 1 Then 'Zeit für Bremsreaktion
             Reaktionszeit = Takt
@@ -57,9 +58,9 @@ Partial Public Class Main
             End If
 
         End If
+        If Daten Then Exit Sub
         ' In each "Case n And TestZeiten = 0", the comparison binds first and And works bitwise on
-        ' n and the Boolean. With TestZeiten 0, True is -1 and 46 And -1 gives 46; otherwise 46
-        ' And 0 gives 0, so these cases then match only a Takt of 0.
+        ' n and the Boolean. TestZeiten is 0 here, True is -1 and 46 And -1 gives 46.
         Select Case Takt
             Case 45
                 ' Device ready: shows the port name and the ready screen of the active mode.
@@ -151,8 +152,7 @@ Partial Public Class Main
                 WartenStart(RT_Status.RT_GRUEN)
 
 
-            ' Codes 57, 58 and 59 carry no TestZeiten condition, so they act in whatever state
-            ' Lesen is waiting.
+            ' Codes 57, 58 and 59 carry no TestZeiten condition.
             Case 57 ' GRÜNER ZWEITER TEST FÜR TESTONLY
                 WartenStartTest2(RT_Status.RT_GRUENTEST2)
 
@@ -265,6 +265,7 @@ Partial Public Class Main
                     COMFehler(0) = My.Computer.Ports.SerialPortNames.Item(cntcomPort)
                     FehlerZeiger = 1
                 Else
+                    If FehlerZeiger > UBound(COMFehler) Then ReDim Preserve COMFehler(FehlerZeiger)
                     COMFehler(FehlerZeiger) = My.Computer.Ports.SerialPortNames.Item(cntcomPort)
                     FehlerZeiger = FehlerZeiger + 1
                 End If
@@ -284,6 +285,7 @@ Partial Public Class Main
                 COMFehler(0) = PortName
                 FehlerZeiger = 1
             Else
+                If FehlerZeiger > UBound(COMFehler) Then ReDim Preserve COMFehler(FehlerZeiger)
                 If PortName IsNot Nothing Then COMFehler(FehlerZeiger) = PortName
                 FehlerZeiger = FehlerZeiger + 1
             End If

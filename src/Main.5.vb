@@ -195,6 +195,8 @@ Partial Public Class Main
             filename = OpenFileDialog1.FileName
             PfadFilm = filename
             Auswertung.ConfigSchreiben()
+            ' The alias movie of the film open so far is closed first, or the new one cannot take it.
+            mciSendString("close movie", (0), 0, 0)
             FilmÖffnen()
         End If
     End Sub
@@ -218,6 +220,7 @@ Partial Public Class Main
             filenameStart = OpenFileDialog1.FileName
             PfadStartfilm = filenameStart
             Auswertung.ConfigSchreiben()
+            mciSendString("close movie1", (0), 0, 0)
             StartFilmÖffnen()
             'Falls ein Sondertest aktiv ist und der Startbildschirm-Anzeigezeit 
             'gesetzt ist nach der Film geänderten Zeit wieder herzustellen
@@ -695,6 +698,7 @@ Partial Public Class Main
         End Try
 
         'Position holen
+        Streng = Space(128)     ' MCI overwrites only the start, so no digits of the length stay
         retVal = mciSendString("status movie position", Streng, 128, 0)
         'String in int umwandeln
         Try
@@ -731,6 +735,7 @@ Partial Public Class Main
         End Try
 
         'Position holen
+        Streng = Space(128)     ' MCI overwrites only the start, so no digits of the length stay
         retVal = mciSendString("status movie position", Streng, 128, 0)
         'String in int umwandeln
         Try

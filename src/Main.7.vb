@@ -104,8 +104,13 @@ Partial Public Class Main
             End If
         End If
         ' Texts are set before the layout below reads label widths for centering.
-        lbl_Held_Headline.Text = "Reaktionszeit"
-        lbl_Held_Neuer_Versuch.Text = "Neuer Versuch? Gaspedal bzw. grüne Taste!"
+        If sprache = "en" Then
+            lbl_Held_Headline.Text = "Reaction time"
+            lbl_Held_Neuer_Versuch.Text = "Want to try again? Gas pedal or green button!"
+        Else
+            lbl_Held_Headline.Text = "Reaktionszeit"
+            lbl_Held_Neuer_Versuch.Text = "Neuer Versuch? Gaspedal bzw. grüne Taste!"
+        End If
 
 
         Dim x As Integer

@@ -527,7 +527,7 @@ Public Class Reaktionstest2
         Else
             Label_Mingesamt.Text = Format(WertMin / 1000, "0.### s")
         End If
-        If WertMax = 2000 Then
+        If WertMax = 0 Then
             Label_Maxgesamt.Text = ""
         Else
             Label_Maxgesamt.Text = Format(WertMax / 1000, "0.### s")
@@ -733,8 +733,9 @@ Public Class Reaktionstest2
 
     ''' <summary>
     ''' Returns to the initial state: "6" is sent to the device, the mode is 0, the optical test
-    ''' comes first, all lists and error counters are cleared, and the ready light and start button
-    ''' are enabled. The start button calls it after the summary, and so does the reset menu.
+    ''' comes first, all lists and error counters are cleared, the light panel shows, printing waits
+    ''' for new totals, and the ready light and start button are enabled. The start button calls it
+    ''' after the summary, and so does the reset menu.
     ''' </summary>
     Private Sub Neustart()
         Dim i
@@ -758,6 +759,9 @@ Public Class Reaktionstest2
 
         ' Only hides the boxes; each display routine sizes its box again when its test is reached.
         Anzeige_clear()
+        pan_Ampel.Visible = True
+        DruckvorschauToolStripMenuItem.Enabled = False
+        DruckenToolStripMenuItem.Enabled = False
         PictureBoxAmpelBereit.BringToFront()
         LabelTest.Text = ""
         LabelHinweis.Text = "Bereit zum optischen Reaktionstest"
@@ -1008,7 +1012,7 @@ Public Class Reaktionstest2
             Dim theRectangle As New Rectangle(180, 280, 20, 20 / Image.Width * Image.Height)
             .DrawImage(Image, theRectangle)
             ' The organiser's name is printed at the left of the same foot line as the logo.
-            .DrawString(String.Format(Auswertung.Benutzer), New Font("arial", 12), Brushes.Black, New Point(20, 280))
+            .DrawString(Auswertung.Benutzer, New Font("arial", 12), Brushes.Black, New Point(20, 280))
 
 
         End With

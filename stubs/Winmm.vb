@@ -8,6 +8,7 @@ Friend Module Winmm
     Private Const MCIERR_UNRECOGNIZED_COMMAND As Integer = 261
     Private Const MCIERR_INVALID_DEVICE_NAME As Integer = 263
     Private Const MCIERR_FILE_NOT_FOUND As Integer = 275
+    Private Const MCIERR_DUPLICATE_ALIAS As Integer = 289
     Private Const FILMLAENGE As Integer = 60000
 
     Private Class Film
@@ -69,6 +70,7 @@ Friend Module Winmm
                 If w(i).ToLowerInvariant() = "alias" Then aliasName = w(i + 1)
                 If w(i).ToLowerInvariant() = "parent" Then f.Fenster = New IntPtr(CLng(w(i + 1)))
             Next
+            If Filme.ContainsKey(aliasName) Then Return MCIERR_DUPLICATE_ALIAS
             Filme(aliasName) = f
             Return 0
         End If
@@ -110,6 +112,9 @@ Friend Module Winmm
                 Else
                     Return MCIERR_UNRECOGNIZED_COMMAND
                 End If
+            Case "info"
+                If rest <> "file" Then Return MCIERR_UNRECOGNIZED_COMMAND
+                antwort = film.Datei
             Case "where"
                 Dim fenster = Control.FromHandle(film.Fenster)
                 If fenster Is Nothing Then Return MCIERR_UNRECOGNIZED_COMMAND

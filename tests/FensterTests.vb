@@ -16,10 +16,12 @@ Module FensterTests
         Hilfe.Close()
     End Sub
 
-    ' "ohne Film" gilt erst nach OK und löscht dann den Filmpfad; Abbrechen lässt alles.
+    ' "ohne Film" gilt erst nach OK und löscht dann den Filmpfad; Abbrechen lässt alles. Startzeit
+    ' und Transparenz, die hier gesperrt sind, bleiben.
     Public Sub TestEinstellungenOhneFilmErstNachOK()
         Dim Fenster = NeuesMain()
         Global.Reaktionstest.Main.PfadFilm = "film.mpg"
+        Dim Startzeit = Global.Reaktionstest.Main.ZeitStartbildschirm, Transparenz = Global.Reaktionstest.Main.HindernisTransparenz
         Dim Dialog = Global.Reaktionstest.My.MyProject.Forms.Einstellungen
         For Each OK In {False, True}
             ImDialog(Dialog, Sub() Fenster.EinstellungenToolStripMenuItem1.PerformClick(),
@@ -32,6 +34,8 @@ Module FensterTests
             Gleich(If(OK, 2, 0), Global.Reaktionstest.Main.FilmFillFlag, "FilmFill nach OK=" & OK)
         Next
         Gleich("", Global.Reaktionstest.Main.PfadFilm, "Filmpfad")
+        Gleich(Startzeit, Global.Reaktionstest.Main.ZeitStartbildschirm, "Startzeit")
+        Gleich(Transparenz, Global.Reaktionstest.Main.HindernisTransparenz, "Transparenz")
     End Sub
 
 End Module

@@ -32,4 +32,48 @@ Module FilmTests
                   End Sub)
     End Sub
 
+    ' Ein zweites Mal über das Menü gewählt, ersetzt der neue Film den offenen; ebenso beim Startfilm.
+    Public Sub TestGewaehlterFilmErsetztDenOffenen()
+        MitKonfig("", Sub(Datei)
+                          Dim Fenster = NeuesMain()
+                          Dim Menues As ToolStripItem() = {Fenster.FilmeAuswählenToolStripMenuItem, Fenster.StartfilmAuswählenToolStripMenuItem}
+                          Dim Namen = {"movie", "movie1"}
+                          For i = 0 To 1
+                              Dim Pfad As String = Nothing
+                              For Each Film In {"a.mp4", "b.mp4"}
+                                  Pfad = IO.Path.Combine(IO.Path.GetTempPath(), Film)
+                                  IO.File.WriteAllText(Pfad, "")
+                                  ImDateidialog(Menues(i), Pfad)
+                              Next
+                              Dim Antwort As String = Space(128)
+                              Winmm.mciSendString("info " & Namen(i) & " file", Antwort, 128, 0)
+                              Gleich(Pfad, Antwort.Trim().Replace(vbNullChar, ""), "Film von " & Namen(i))
+                          Next
+                      End Sub)
+    End Sub
+
+    ' Wählt über den Menüpunkt die Datei im Dateidialog von Mono: Namen eintragen, "Open".
+    Sub ImDateidialog(ByVal Menue As ToolStripItem, ByVal Pfad As String)
+        Dim Fehler As Exception = Nothing
+        Dim Arbeiter As New Threading.Thread(Sub()
+                                                 Try
+                                                     Dim Dialog As Form = Nothing
+                                                     Pruefe(Warte(Function()
+                                                                      Dialog = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.GetType().Name = "DialogForm")
+                                                                      Return Dialog IsNot Nothing AndAlso Dialog.Visible
+                                                                  End Function, 5000), "kein Dateidialog")
+                                                     Dialog.Invoke(Sub()
+                                                                       Dialog.Controls.OfType(Of ComboBox).First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.Text = "").Text = Pfad
+                                                                       Dialog.Controls.OfType(Of Button).First(Function(b) b.Text = "Open").PerformClick()
+                                                                   End Sub)
+                                                 Catch ex As Exception
+                                                     Fehler = ex
+                                                 End Try
+                                             End Sub)
+        Arbeiter.Start()
+        Menue.PerformClick()
+        Arbeiter.Join()
+        If Fehler IsNot Nothing Then Throw Fehler
+    End Sub
+
 End Module

@@ -38,6 +38,7 @@ Module Geraet
         If Fenster IsNot Nothing Then Fenster.SerialPort1.Close()
         Meldungen.Titel.Clear()     ' legt auch die Uhr an, die Meldungen schließt
         Global.Reaktionstest.My.MyProject.Forms.Main = Nothing
+        Winmm.mciSendString("close all", Nothing, 0, 0)     ' wie nach einem Programmende
         Fenster = Global.Reaktionstest.My.MyProject.Forms.Main
         Fenster.Show()
         Application.DoEvents()
@@ -49,6 +50,14 @@ Module Geraet
         Attrappe.StandardInput.WriteLine(Eingabe)
         Attrappe.StandardInput.Flush()
         Warte(Function() False, DanachMs)
+    End Sub
+
+    ' Zeilen, wie sie der Empfang vom Gerät der Reihe nach an die Auswertung (ausgabe) gibt.
+    Sub VomGeraet(ByVal Fenster As Main, ByVal ParamArray Zeilen As String())
+        Dim Ausgabe = GetType(Main).GetMethod("ausgabe", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        For Each Zeile In Zeilen
+            Ausgabe.Invoke(Fenster, New Object() {Zeile, EventArgs.Empty})
+        Next
     End Sub
 
     ' Wartet, bis die Attrappe den Code sendet (frühere Meldungen werden verworfen).
@@ -108,13 +117,14 @@ End Module
 Module Meldungen
 
     Public Titel As New List(Of String)
+    Public Antwort As DialogResult = DialogResult.OK
     Private WithEvents Uhr As New Timer With {.Interval = 100, .Enabled = True}
 
     Private Sub Uhr_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Uhr.Tick
         For Each Offen As Form In Application.OpenForms.Cast(Of Form).ToList()
             If Offen.GetType().Name = "MessageBoxForm" Then
                 Titel.Add(Offen.Text)
-                Offen.DialogResult = DialogResult.OK
+                Offen.DialogResult = Antwort
             End If
         Next
     End Sub

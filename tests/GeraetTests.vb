@@ -10,6 +10,19 @@ Module GeraetTests
         Pruefe(Warte(Function() Fenster.LabelHinweis.Text = "Bitte Gas oder Bremse betätigen.", 3000), Fenster.LabelHinweis.Text)
     End Sub
 
+    ' Angeforderte Zeiten und Versionsnummern sind nur Daten, auch wenn sie Statuscodes gleichen:
+    ' eine Umsetzzeit von 90 ms kündigt keine Version an, eine Version 0 startet keinen Test.
+    Public Sub TestZeitenUndVersionSindKeineStatuscodes()
+        Environment.SetEnvironmentVariable("REAKTIONSTEST_ARDUINO", Nothing)
+        Dim Fenster = NeuesMain()
+        VomGeraet(Fenster, "49", "204", "90", "46")
+        Gleich(90, Global.Reaktionstest.Main.Umsetzzeit, "Umsetzzeit")
+        Gleich("", Fenster.LabelReaktionszeit.Text, "Zeit beim nächsten Start")
+        VomGeraet(Fenster, "49", "300", "150", "90", "0", "3")
+        Pruefe(Fenster.LabelHinweis.Text.StartsWith("Testgerät Version 0.3 - "), Fenster.LabelHinweis.Text)
+        Pruefe(Fenster.LabelReaktionszeit.Text <> "", "Zeit durch Version 0 gelöscht")
+    End Sub
+
     Public Sub TestBremseBeiGasMeldetFehler()
         Dim Fenster = MainMitGeraet()
         Fenster.ButtonStart.PerformClick()
@@ -55,7 +68,7 @@ End Module
 Module Reaktionstest2Tests
 
     ' Je ein Versuch optisch, akustisch und zufällig (immer gebremst: Treffer oder Fehler), dann
-    ' das Gesamtergebnis.
+    ' das Gesamtergebnis; Neustarten aus dem Menü zeigt wieder die Ampel und sperrt den Druck.
     Public Sub TestZweiterTestLaeuftBisZumGesamtergebnis()
         Dim Fenster = MainMitGeraet()
         Dim Dialog = Global.Reaktionstest.My.MyProject.Forms.Reaktionstest2
@@ -81,6 +94,13 @@ Module Reaktionstest2Tests
                      Gleich(Format(Kleinste / 1000, "0.### s"), Dialog.Label_Mingesamt.Text, "Minimum gesamt")
                      Pruefe(Dialog.GroupBox_Gesamt.Visible, "kein Gesamtergebnis")
                      ZeigtDruckvorschau(Fenster, Dialog.PrintDocument1, Dialog.DruckvorschauToolStripMenuItem)
+                     Meldungen.Antwort = DialogResult.Yes
+                     Try
+                         Fenster.Invoke(Sub() Dialog.ResetToolStripMenuItem1.PerformClick())
+                     Finally
+                         Meldungen.Antwort = DialogResult.OK
+                     End Try
+                     Pruefe(Dialog.pan_Ampel.Visible AndAlso Not Dialog.DruckenToolStripMenuItem.Enabled, "Ampel oder Druck nach Neustart")
                  End Sub)
     End Sub
 

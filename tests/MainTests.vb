@@ -8,6 +8,21 @@ Module MainTests
         Pruefe(Not Fenster.ButtonStart.Visible, "ButtonStart sichtbar ohne Gerät")
     End Sub
 
+    ' Ein gelisteter Port, der sich nicht öffnen lässt, meldet das bei jeder Wahl, auch öfter, als
+    ' es Ports gibt.
+    Public Sub TestPortOhneGeraetMehrfachGewaehlt()
+        Environment.SetEnvironmentVariable("REAKTIONSTEST_ARDUINO", Nothing)
+        Dim Fenster = NeuesMain()
+        Dim Nummer = Fenster.cbSerialPortNames.Items.Add("/dev/ttyNichtDa")
+        Dim Mal = IO.Ports.SerialPort.GetPortNames().Length + 2
+        Meldungen.Titel.Clear()
+        For i = 1 To Mal
+            Fenster.cbSerialPortNames.SelectedIndex = Nummer
+            Fenster.cbSerialPortNames.SelectedIndex = 0
+        Next
+        Pruefe(Meldungen.Titel.Count >= Mal, Meldungen.Titel.Count & " Meldungen")
+    End Sub
+
     Public Sub TestNormalerReaktionstestMisstZeiten()
         Dim Fenster = MainMitGeraet()
         NormalerTest(Fenster)
