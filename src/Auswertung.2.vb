@@ -1,4 +1,4 @@
-﻿' Computes and shows a vehicle's stopping time and distance from a chosen vehicle type, speed and
+' Computes and shows a vehicle's stopping time and distance from a chosen vehicle type, speed and
 ' deceleration level, combined with the reaction and transfer times held on Main. On load the form
 ' places itself, reads the config file through ConfigLesen, fills the selection boxes and runs
 ' fVerzoegerung, Rechnen and Anzeige. Each later change to speed, vehicle type or deceleration

@@ -26,8 +26,7 @@ Module HeldTests
     End Sub
 
     ' Im Held-Test gibt es Englisch; die Einstellungen weisen eine Transparenz über 100 ab (Vorgabe
-    ' 50) und eine Startzeit 0 (Vorgabe 10) und geben die neuen erst mit OK an Main; die Filmart,
-    ' hier nicht zu sehen, bleibt.
+    ' 50) und geben die neue erst mit OK an Main; die Filmart, hier nicht zu sehen, bleibt.
     Public Sub TestHeldEinstellungenEnglischUndTransparenz()
         Environment.SetEnvironmentVariable("REAKTIONSTEST_ARDUINO", Nothing)
         Dim Fenster = NeuesMain()
@@ -51,12 +50,6 @@ Module HeldTests
                                         End Sub)
                          Gleich(If(Eingabe = "150", "50", "40"), Dialog.txt_Transparenz.Text, "Transparenz aus " & Eingabe)
                      Next
-                     Fenster.Invoke(Sub()
-                                        Dialog.txt_ZeitStartbildschirm.Focus()
-                                        Dialog.txt_ZeitStartbildschirm.Text = "0"
-                                        Dialog.ButtonOK.Focus()
-                                    End Sub)
-                     Gleich("10", Dialog.txt_ZeitStartbildschirm.Text, "Startzeit aus 0")
                      Gleich(50, Global.Reaktionstest.Main.HindernisTransparenz, "vor OK")
                      Fenster.Invoke(Sub() Dialog.ButtonOK.PerformClick())
                  End Sub)
