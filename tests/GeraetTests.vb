@@ -60,6 +60,7 @@ Module GeraetTests
                      Pedal("gas")
                      Pruefe(Warte(Function() Dialog.RectangleShape2.FillColor = Color.White, 3000), "Gas nicht gezeigt")
                      Gleich(Color.Red, Dialog.OvalShape7.FillColor, "Rot bleibt")
+                     Pedal("gas los")    ' sonst zeigt die Attrappe beim nächsten Start sofort Grün
                  End Sub)
     End Sub
 
