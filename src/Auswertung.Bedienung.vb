@@ -221,7 +221,7 @@ Partial Public Class Auswertung
     ''' <summary>
     ''' Same cycle as the other picture box, so a click on either one advances the shared mode.
     ''' </summary>
-    Private Sub PictureBoxRrahmen1_Click(sender As Object, e As EventArgs) Handles PictureBoxRahmen1.Click
+    Private Sub PictureBoxRahmen1_Click(sender As Object, e As EventArgs) Handles PictureBoxRahmen1.Click
 
         If (KurvenFlag = 1) Then
             KurvenFlag = 2

@@ -74,15 +74,15 @@ Partial Public Class Auswertung
         Main.Zoom = HindernisZoomRetten
 
 
-        ComboBoxFahzeugart.Items.Clear()
-        ComboBoxFahzeugart.Text = ""
-        ComboBoxFahzeugart.Items.Add("PKW")
-        ComboBoxFahzeugart.Items.Add("LKW")
-        ComboBoxFahzeugart.Items.Add("MOTORRAD")
+        ComboBoxFahrzeugart.Items.Clear()
+        ComboBoxFahrzeugart.Text = ""
+        ComboBoxFahrzeugart.Items.Add("PKW")
+        ComboBoxFahrzeugart.Items.Add("LKW")
+        ComboBoxFahrzeugart.Items.Add("MOTORRAD")
 
         ' This index is valid because ConfigLesen limited Fahrzeugart to 0 to 2; the
         ' SelectedIndexChanged it raises does nothing, since the index already equals Fahrzeugart.
-        ComboBoxFahzeugart.SelectedIndex = Fahrzeugart
+        ComboBoxFahrzeugart.SelectedIndex = Fahrzeugart
 
         TextBoxGeschwindigkeit.Text = Format(Geschwindigkeit, "# km/h")
         ' Fills the deceleration list for the current vehicle, then fVerzoegerung turns the index
@@ -121,7 +121,7 @@ Partial Public Class Auswertung
         Ansprechzeit = 0.05
         ' Defaults are set before reading, so any key missing from the file, or not reached
         ' because of an error, keeps its default.
-        Fahrzeugart = 0                     ' PKW
+        Fahrzeugart = Fahrzeugarten.PKW
         Geschwindigkeit = 50
         Verzoegerungindex = 15
         Main.Zoom = 50
@@ -180,19 +180,19 @@ Partial Public Class Auswertung
         Catch ex As Exception
         End Try
         ' Variablen überprüfen, wegen Fehleingaben in ConfigDatei
-        If Fahrzeugart > 2 Or Fahrzeugart < 0 Then Fahrzeugart = 0
+        If Fahrzeugart > Fahrzeugarten.MOTORRAD Or Fahrzeugart < Fahrzeugarten.PKW Then Fahrzeugart = Fahrzeugarten.PKW
         If Main.FilmFillFlag > 2 Then Main.FilmFillFlag = 0
         ' The upper bound is the last entry of the combined list for the vehicle, and an index out
         ' of range falls back to 15 for PKW and 10 otherwise. The same rules run again in
-        ' ComboBoxFahzeugart_SelectedIndexChanged.
+        ' ComboBoxFahrzeugart_SelectedIndexChanged.
         Select Case Fahrzeugart
-            Case 0
+            Case Fahrzeugarten.PKW
                 If Verzoegerungindex > (TextVerzoegerung.Count - 1 + TextVerzoegerungPKW.Count) Or Verzoegerungindex < 0 Then Verzoegerungindex = 15
                 Schwellzeit = Schwellzeithydraulisch
-            Case 1
+            Case Fahrzeugarten.LKW
                 If Verzoegerungindex > (TextVerzoegerung.Count - 1 + TextVerzoegerungLKW.Count) Or Verzoegerungindex < 0 Then Verzoegerungindex = 10
                 Schwellzeit = Schwellzeitdruckluft
-            Case 2
+            Case Fahrzeugarten.MOTORRAD
                 If Verzoegerungindex > (TextVerzoegerung.Count - 1 + TextVerzoegerungMOTORRAD.Count) Or Verzoegerungindex < 0 Then Verzoegerungindex = 10
                 Schwellzeit = Schwellzeithydraulisch
         End Select
@@ -322,17 +322,17 @@ Partial Public Class Auswertung
             ComboBoxVerzoegerung.Items.Add((TextVerzoegerung(i)))
         Next i
         Select Case Fahrzeugart
-            Case 0
+            Case Fahrzeugarten.PKW
                 ' Anzeige der PKW Verzögerungen in ComboBoxVerzoegerung
                 For k = 0 To (TextVerzoegerungPKW.Count - 1)
                     ComboBoxVerzoegerung.Items.Add((TextVerzoegerungPKW(k)))
                 Next k
-            Case 1
+            Case Fahrzeugarten.LKW
                 ' Anzeige der LKW Verzögerungen in ComboBoxVerzoegerung
                 For l = 0 To (TextVerzoegerungLKW.Count - 1)
                     ComboBoxVerzoegerung.Items.Add((TextVerzoegerungLKW(l)))
                 Next l
-            Case 2
+            Case Fahrzeugarten.MOTORRAD
                 ' Anzeige der MOTORRAD Verzögerungen in ComboBoxVerzoegerung
                 For m = 0 To (TextVerzoegerungMOTORRAD.Count - 1)
                     ComboBoxVerzoegerung.Items.Add((TextVerzoegerungMOTORRAD(m)))
@@ -372,7 +372,7 @@ Partial Public Class Auswertung
         ' Fahrzeugart must already be set when this runs, because the same index means a different
         ' value for each vehicle.
         Select Case Fahrzeugart
-            Case 0
+            Case Fahrzeugarten.PKW
                 ' Fahrzeugart PKW
                 Select Case VerAnzeigeHand
                     Case 8
@@ -398,7 +398,7 @@ Partial Public Class Auswertung
                     Case 18
                         Verzoegerung = 8
                 End Select
-            Case 1
+            Case Fahrzeugarten.LKW
                 ' Fahrzeugartt LKW
                 Select Case VerAnzeigeHand
                     Case 8
@@ -415,7 +415,7 @@ Partial Public Class Auswertung
                         Verzoegerung = 5.5
                 End Select
                 ' Fahrzeugart Motorrad
-            Case 2
+            Case Fahrzeugarten.MOTORRAD
                 Select Case VerAnzeigeHand
                     Case 8
                         Verzoegerung = 4
@@ -430,34 +430,34 @@ Partial Public Class Auswertung
     ''' <summary>
     ''' GotFocus and LostFocus keep Fahrzeugart and the combo box selection in step.
     ''' </summary>
-    Private Sub ComboBoxFahzeugart_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxFahzeugart.GotFocus
+    Private Sub ComboBoxFahrzeugart_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxFahrzeugart.GotFocus
         ' Fahrzeugart (PKW, LKW, MOTORRAD)
 
-        Fahrzeugart = ComboBoxFahzeugart.SelectedIndex
+        Fahrzeugart = ComboBoxFahrzeugart.SelectedIndex
 
     End Sub
 
 
-    Private Sub ComboBoxFahzeugart_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxFahzeugart.LostFocus
-        ComboBoxFahzeugart.SelectedIndex = Fahrzeugart
+    Private Sub ComboBoxFahrzeugart_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxFahrzeugart.LostFocus
+        ComboBoxFahrzeugart.SelectedIndex = Fahrzeugart
     End Sub
 
-    Private Sub ComboBoxFahzeugart_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxFahzeugart.SelectedIndexChanged
+    Private Sub ComboBoxFahrzeugart_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxFahrzeugart.SelectedIndexChanged
         ' Comparing with the stored type means that setting the same index again, as Load and
         ' LostFocus do, causes no recompute.
-        If Fahrzeugart <> ComboBoxFahzeugart.SelectedIndex Then
+        If Fahrzeugart <> ComboBoxFahrzeugart.SelectedIndex Then
             'Nur wenn wirklich geändert wurde wegen Prozessorzeit
-            Fahrzeugart = ComboBoxFahzeugart.SelectedIndex
+            Fahrzeugart = ComboBoxFahrzeugart.SelectedIndex
             ' The index is limited to the new vehicle's list, since its length can differ, and the
             ' threshold time for the new type is picked.
             Select Case Fahrzeugart
-                Case 0
+                Case Fahrzeugarten.PKW
                     If Verzoegerungindex > (TextVerzoegerung.Count - 1 + TextVerzoegerungPKW.Count) Or Verzoegerungindex < 0 Then Verzoegerungindex = 15
                     Schwellzeit = Schwellzeithydraulisch
-                Case 1
+                Case Fahrzeugarten.LKW
                     If Verzoegerungindex > (TextVerzoegerung.Count - 1 + TextVerzoegerungLKW.Count) Or Verzoegerungindex < 0 Then Verzoegerungindex = 10
                     Schwellzeit = Schwellzeitdruckluft
-                Case 2
+                Case Fahrzeugarten.MOTORRAD
                     If Verzoegerungindex > (TextVerzoegerung.Count - 1 + TextVerzoegerungMOTORRAD.Count) Or Verzoegerungindex < 0 Then Verzoegerungindex = 10
                     Schwellzeit = Schwellzeithydraulisch
             End Select

@@ -42,7 +42,7 @@ Partial Class Auswertung
         Me.LabelVerzoegerung = New System.Windows.Forms.Label()
         Me.TextBoxGeschwindigkeit = New System.Windows.Forms.TextBox()
         Me.LabelGeschwindigkeit = New System.Windows.Forms.Label()
-        Me.ComboBoxFahzeugart = New System.Windows.Forms.ComboBox()
+        Me.ComboBoxFahrzeugart = New System.Windows.Forms.ComboBox()
         Me.LabelFahrzeugart = New System.Windows.Forms.Label()
         Me.PictureBoxRahmen = New System.Windows.Forms.PictureBox()
         Me.PictureBoxRahmen1 = New System.Windows.Forms.PictureBox()
@@ -445,7 +445,7 @@ Partial Class Auswertung
         Me.GroupBox2.Controls.Add(Me.LabelVerzoegerung)
         Me.GroupBox2.Controls.Add(Me.TextBoxGeschwindigkeit)
         Me.GroupBox2.Controls.Add(Me.LabelGeschwindigkeit)
-        Me.GroupBox2.Controls.Add(Me.ComboBoxFahzeugart)
+        Me.GroupBox2.Controls.Add(Me.ComboBoxFahrzeugart)
         Me.GroupBox2.Controls.Add(Me.LabelFahrzeugart)
         Me.GroupBox2.Location = New System.Drawing.Point(795, 32)
         Me.GroupBox2.Margin = New System.Windows.Forms.Padding(4)
@@ -549,15 +549,15 @@ Partial Class Auswertung
         Me.LabelGeschwindigkeit.TabIndex = 2
         Me.LabelGeschwindigkeit.Text = "Geschwindigkeit:"
         '
-        'ComboBoxFahzeugart
+        'ComboBoxFahrzeugart
         '
-        Me.ComboBoxFahzeugart.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ComboBoxFahzeugart.FormattingEnabled = True
-        Me.ComboBoxFahzeugart.Location = New System.Drawing.Point(176, 16)
-        Me.ComboBoxFahzeugart.Margin = New System.Windows.Forms.Padding(4)
-        Me.ComboBoxFahzeugart.Name = "ComboBoxFahzeugart"
-        Me.ComboBoxFahzeugart.Size = New System.Drawing.Size(179, 26)
-        Me.ComboBoxFahzeugart.TabIndex = 1
+        Me.ComboBoxFahrzeugart.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ComboBoxFahrzeugart.FormattingEnabled = True
+        Me.ComboBoxFahrzeugart.Location = New System.Drawing.Point(176, 16)
+        Me.ComboBoxFahrzeugart.Margin = New System.Windows.Forms.Padding(4)
+        Me.ComboBoxFahrzeugart.Name = "ComboBoxFahrzeugart"
+        Me.ComboBoxFahrzeugart.Size = New System.Drawing.Size(179, 26)
+        Me.ComboBoxFahrzeugart.TabIndex = 1
         '
         'LabelFahrzeugart
         '

@@ -36,7 +36,7 @@ Partial Class Auswertung
     Friend WithEvents LabelVerzoegerung As System.Windows.Forms.Label
     Friend WithEvents TextBoxGeschwindigkeit As System.Windows.Forms.TextBox
     Friend WithEvents LabelGeschwindigkeit As System.Windows.Forms.Label
-    Friend WithEvents ComboBoxFahzeugart As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboBoxFahrzeugart As System.Windows.Forms.ComboBox
     Friend WithEvents LabelFahrzeugart As System.Windows.Forms.Label
     Friend WithEvents LabelVerzoegerungWert As System.Windows.Forms.Label
     Friend WithEvents PictureBoxLogo As System.Windows.Forms.PictureBox

@@ -4,7 +4,7 @@ Public Class HindernisReh
         Main.Main_KeyDown(sender, e)
     End Sub
 
-    Private Sub Hindernis_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub HindernisReh_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Text = String.Empty
         Me.ControlBox = False
         Me.FormBorderStyle = Windows.Forms.FormBorderStyle.None

@@ -40,7 +40,7 @@ Partial Class MPUTest
         Me.MPUTestToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.DemomodeStartenToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.OptionenToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.GerätertestToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.GerätetestToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.LabelHinweis = New System.Windows.Forms.Label()
         Me.MenuStrip1.SuspendLayout()
         Me.SuspendLayout()
@@ -151,16 +151,16 @@ Partial Class MPUTest
         '
         'OptionenToolStripMenuItem
         '
-        Me.OptionenToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.GerätertestToolStripMenuItem})
+        Me.OptionenToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.GerätetestToolStripMenuItem})
         Me.OptionenToolStripMenuItem.Name = "OptionenToolStripMenuItem"
         Me.OptionenToolStripMenuItem.Size = New System.Drawing.Size(83, 24)
         Me.OptionenToolStripMenuItem.Text = "Optionen"
         '
-        'GerätertestToolStripMenuItem
+        'GerätetestToolStripMenuItem
         '
-        Me.GerätertestToolStripMenuItem.Name = "GerätertestToolStripMenuItem"
-        Me.GerätertestToolStripMenuItem.Size = New System.Drawing.Size(146, 24)
-        Me.GerätertestToolStripMenuItem.Text = "Gerätetest"
+        Me.GerätetestToolStripMenuItem.Name = "GerätetestToolStripMenuItem"
+        Me.GerätetestToolStripMenuItem.Size = New System.Drawing.Size(146, 24)
+        Me.GerätetestToolStripMenuItem.Text = "Gerätetest"
         '
         'LabelHinweis
         '
@@ -210,7 +210,7 @@ Partial Class MPUTest
     Friend WithEvents RectangleShape2 As Microsoft.VisualBasic.PowerPacks.RectangleShape
     Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
     Friend WithEvents OptionenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents GerätertestToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GerätetestToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents LabelHinweis As System.Windows.Forms.Label
     Friend WithEvents MPUTestToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents DemomodeStartenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem

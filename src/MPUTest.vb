@@ -306,7 +306,7 @@ Public Class MPUTest
     ''' The Gerätetest menu item passes mode 2 and the Demomode starten item passes mode 3; this
     ''' form does not read these numbers itself.
     ''' </summary>
-    Private Sub GerätetestToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GerätertestToolStripMenuItem.Click
+    Private Sub GerätetestToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GerätetestToolStripMenuItem.Click
         Main.TestStarten(2)
     End Sub
 

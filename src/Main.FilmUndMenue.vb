@@ -241,7 +241,7 @@ Partial Public Class Main
     Private Sub FilmÖffnen()
         ' This 128-character buffer gives MCI room to write the length reply; the buffer size is
         ' passed along with it.
-        Dim Streng As String = Space(128)
+        Dim Antwort As String = Space(128)
 
 
         'Den Dateipfad in " " einschließen, sonst kommt bei Leerzeichen in der 
@@ -264,17 +264,17 @@ Partial Public Class Main
         retVal = mciSendString("Set movie time format milliseconds", Nothing, 0, 0)
 
         'Filmlänge in milli secunden bestimmen
-        retVal = mciSendString("status movie length", Streng, 128, 0)
+        retVal = mciSendString("status movie length", Antwort, 128, 0)
         ' The reply ends in a null character, which is removed before CInt. Any reply that is not
         ' numeric gives a length of 0.
         Try
-            MovieLength = CInt(Streng.Trim.Replace(Chr(0), ""))
+            MovieLength = CInt(Antwort.Trim.Replace(Chr(0), ""))
         Catch
             MovieLength = 0
         End Try
         ToolStripStatusLabel4.Text = "t=" & MovieLength & "ms"
         If D Then LabelDebug.Text = ("MovieLength [Int][ms] = " & MovieLength & _
-                                " | Filmlänge [string][ms] = " & Streng.Trim)
+                                " | Filmlänge [string][ms] = " & Antwort.Trim)
 
         ' Playing and then pausing right away loads and shows the first frame. The film then waits
         ' at that frame for resume.
@@ -508,7 +508,7 @@ Partial Public Class Main
 
     Private Sub PictureBoxMovie_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBoxMovie.Click
 
-        Dim Streng As String = Space(128)
+        Dim Antwort As String = Space(128)
 
     End Sub
 
@@ -683,26 +683,26 @@ Partial Public Class Main
     ''' Handles ButtonPlay. It writes the film length, the current position and the load state into
     ''' LabelDebug, then resumes the main film.
     ''' </summary>
-    Private Sub ButtonBeenden_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonPlay.Click
-        Dim Streng As String = Space(128)
+    Private Sub ButtonPlay_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonPlay.Click
+        Dim Antwort As String = Space(128)
         Dim Position, Laenge As Integer
 
         'Filmlaenge holen
-        retVal = mciSendString("status movie length", Streng, 128, 0)
+        retVal = mciSendString("status movie length", Antwort, 128, 0)
         'Filmlänge in int Wandeln
         Try
             ' Unreadable MCI replies become 0, so the debug line always shows numbers.
-            Laenge = CInt(Streng.Trim.Replace(Chr(0), ""))
+            Laenge = CInt(Antwort.Trim.Replace(Chr(0), ""))
         Catch
             Laenge = 0
         End Try
 
         'Position holen
-        Streng = Space(128)     ' MCI overwrites only the start, so no digits of the length stay
-        retVal = mciSendString("status movie position", Streng, 128, 0)
+        Antwort = Space(128)     ' MCI overwrites only the start, so no digits of the length stay
+        retVal = mciSendString("status movie position", Antwort, 128, 0)
         'String in int umwandeln
         Try
-            Position = CInt(Streng.Trim.Replace(Chr(0), ""))
+            Position = CInt(Antwort.Trim.Replace(Chr(0), ""))
         Catch
             Position = 0
         End Try
@@ -721,25 +721,25 @@ Partial Public Class Main
     ''' film at its current position.
     ''' </summary>
     Private Sub ButtonPause_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonPause.Click
-        Dim Streng As String = Space(128)
+        Dim Antwort As String = Space(128)
         Dim Position, Laenge As Integer
 
 
         'Filmlaenge holen
-        retVal = mciSendString("status movie length", Streng, 128, 0)
+        retVal = mciSendString("status movie length", Antwort, 128, 0)
         'Filmlänge in int Wandeln
         Try
-            Laenge = CInt(Streng.Trim.Replace(Chr(0), ""))
+            Laenge = CInt(Antwort.Trim.Replace(Chr(0), ""))
         Catch
             Laenge = 0
         End Try
 
         'Position holen
-        Streng = Space(128)     ' MCI overwrites only the start, so no digits of the length stay
-        retVal = mciSendString("status movie position", Streng, 128, 0)
+        Antwort = Space(128)     ' MCI overwrites only the start, so no digits of the length stay
+        retVal = mciSendString("status movie position", Antwort, 128, 0)
         'String in int umwandeln
         Try
-            Position = CInt(Streng.Trim.Replace(Chr(0), ""))
+            Position = CInt(Antwort.Trim.Replace(Chr(0), ""))
         Catch
             Position = 0
         End Try

@@ -173,13 +173,13 @@ Partial Public Class Main
         e.Graphics.DrawString("km/h", myFont, Brushes.White, CSng(w2), CSng(h2 - r / 5), DrawFormat)
 
         '#Anzeige_PKW/LKW
-        If Auswertung.Fahrzeugart = 0 Then
+        If Auswertung.Fahrzeugart = Auswertung.Fahrzeugarten.PKW Then
             ' Fahrzeugart 0, 1 and 2 select PKW, LKW and Motorrad; any other value leaves the box
             ' empty.
             e.Graphics.DrawString("PKW", myFont, Brushes.Black, CSng(w2), CSng(h2 + r / 3), DrawFormat)
-        ElseIf Auswertung.Fahrzeugart = 1 Then
+        ElseIf Auswertung.Fahrzeugart = Auswertung.Fahrzeugarten.LKW Then
             e.Graphics.DrawString("LKW", myFont, Brushes.Black, CSng(w2), CSng(h2 + r / 3), DrawFormat)
-        ElseIf Auswertung.Fahrzeugart = 2 Then
+        ElseIf Auswertung.Fahrzeugart = Auswertung.Fahrzeugarten.MOTORRAD Then
             e.Graphics.DrawString("Motorrad", myFont, Brushes.Black, CSng(w2), CSng(h2 + r / 3), DrawFormat)
         Else
             e.Graphics.DrawString("", myFont, Brushes.Black, CSng(w2), CSng(h2 + r / 3), DrawFormat)
@@ -461,7 +461,7 @@ Partial Public Class Main
     ''' The flag must be set here because ConfigSondertestHeld clears ReaktionOnly but never sets
     ''' SondertestHeld itself.
     ''' </summary>
-    Private Sub HeldtoolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HeldToolStripMenuItem.Click
+    Private Sub HeldToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HeldToolStripMenuItem.Click
         SondertestHeld = True
         ConfigSondertestHeld()
     End Sub

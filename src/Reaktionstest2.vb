@@ -10,7 +10,7 @@ Public Class Reaktionstest2
     ''' <summary>
     ''' Closing the window resets the shared test mode to 0 and maximizes the main window again.
     ''' </summary>
-    Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub Reaktionstest2_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Main.ModeTest2 = 0
         Reaktionstest.Main.WindowState = FormWindowState.Maximized
     End Sub
@@ -54,7 +54,7 @@ Public Class Reaktionstest2
     Public Fehler_optisch, Fehler_akustisch, Fehler_optaku As Integer
     Private Fehler_gesamt As Integer
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Reaktionstest2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Dim i, k As Integer
 
@@ -786,7 +786,7 @@ Public Class Reaktionstest2
     End Sub
 
     ''' <summary>
-    ''' The same Yes/No guard runs before closing, and closing then runs Form1_FormClosing.
+    ''' The same Yes/No guard runs before closing, and closing then runs Reaktionstest2_FormClosing.
     ''' </summary>
     Private Sub BeendenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BeendenToolStripMenuItem.Click
         Dim Inhalt As String

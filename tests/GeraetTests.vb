@@ -53,7 +53,7 @@ Module GeraetTests
         Dim Dialog = Global.Reaktionstest.My.MyProject.Forms.MPUTest
         ImDialog(Dialog, Sub() Fenster.MPUTestToolStripMenuItem.PerformClick(),
                  Sub()
-                     Fenster.Invoke(Sub() Dialog.GerätertestToolStripMenuItem.PerformClick())
+                     Fenster.Invoke(Sub() Dialog.GerätetestToolStripMenuItem.PerformClick())
                      Pruefe(Warte(Function() Dialog.LabelHinweis.Text.StartsWith("Zum Testen der Hardware"), 3000), Dialog.LabelHinweis.Text)
                      Pedal("rot")
                      Pruefe(Warte(Function() Dialog.OvalShape7.FillColor = Color.Red AndAlso Dialog.OvalShape4.FillColor = Color.Red, 3000), "Rot nicht gezeigt")

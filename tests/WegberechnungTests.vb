@@ -41,7 +41,7 @@ Module WegberechnungTests
                           ImDialog(Dialog, Sub() Fenster.ButtonAuswertung.PerformClick(),
                                    Sub()
                                        Warte(Function() Dialog.LabelReaktionszeitms.Text.StartsWith("tR"), 3000)
-                                       Fenster.Invoke(Sub() Dialog.ComboBoxFahzeugart.SelectedIndex = 1)
+                                       Fenster.Invoke(Sub() Dialog.ComboBoxFahrzeugart.SelectedIndex = 1)
                                        Gleich(Format(4.5, "0.# m/s²"), Dialog.LabelVerzoegerungWert.Text, "Verzögerung LKW")
                                        Gleich(Format(50 * 50 / 4.5 / 25.92, "sB = 0.0 m"), Dialog.LabelBremswegm.Text, "Bremsweg LKW")
                                        For Each Eingabe In {"schnell", "0", "500", Nothing}
