@@ -308,12 +308,12 @@ Partial Public Class Auswertung
         Dim lokalDir As String = lokal.TrimEnd("\"c) + "\G.Brivador"
         Dim Pfad As String = System.Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
         Dim PfadDir As String = Pfad.TrimEnd("\"c)
-        Dim lokaiInfo As System.IO.DirectoryInfo = New System.IO.DirectoryInfo(lokalDir)
+        Dim lokalInfo As System.IO.DirectoryInfo = New System.IO.DirectoryInfo(lokalDir)
         Try
             ' The config file is moved out of Documents only in the call that creates the folder;
             ' once the folder exists, a config file left in Documents stays where it is.
-            If lokaiInfo.Exists = False Then
-                lokaiInfo.Create()
+            If lokalInfo.Exists = False Then
+                lokalInfo.Create()
                 If My.Computer.FileSystem.FileExists(PfadDir + "\Reaktionstest.config") Then
                     My.Computer.FileSystem.MoveFile(PfadDir + "\Reaktionstest.config", lokalDir + "\Reaktionstest.config")
                 End If

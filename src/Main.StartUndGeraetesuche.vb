@@ -74,7 +74,7 @@ Partial Public Class Main
         ' their German texts.
         Sprache = "de"
 
-        Me.ModeTest2 = False
+        ModeTest2 = 0
 
         ToolStripStatusLabel1.Text = "RT:"
         ToolStripStatusLabel2.Text = ""
@@ -239,7 +239,6 @@ Partial Public Class Main
             ButtonStart.Top = pan_Auswertung.Top - ButtonStart.Height - 3
             ButtonStart.Left = Me.Width - ButtonStart.Width / 2 - Abstand
 
-            Dim a As Integer = ButtonStart.Top - pan_Ampel.Top - pan_Ampel.Height
             ' The speedometer is shown at 245 x 245 only when the gap between the traffic light's
             ' bottom and the start button is more than 245 px. Otherwise it is hidden and moved
             ' 100 px past the right edge.
@@ -270,7 +269,7 @@ Partial Public Class Main
                 ' Example: Width 1280 and Abstand 120 give b = 520. That is above 245, so the
                 ' speedometer is shown 300 px from the right edge.
                 Dim b As Integer = Me.Width / 2 - Abstand - 20
-                If (b) > 245 Then
+                If b > 245 Then
                     PictureBoxTacho.Width = 245
                     PictureBoxTacho.Height = 245
                     PictureBoxTacho.Top = pan_Ampel.Top + 20

@@ -33,7 +33,6 @@ Partial Public Class Main
         ''Zeichnungen festlegen
         Dim g As Graphics = e.Graphics
         Dim h, w, h2, w2 As Integer
-        Dim s, c As Double
         Dim a, b As Double
         Dim x, y As Integer
         Dim winkel As Integer
@@ -42,7 +41,6 @@ Partial Public Class Main
         Dim Rect As Rectangle
         Dim r As Integer
         Dim Fill As New SolidBrush(Color.Red) 'Füllfarbe "rot"
-        Dim myEllipse As Graphics
         Dim Size As SizeF
         Dim DrawFormat As New StringFormat
         DrawFormat.Alignment = StringAlignment.Center
