@@ -303,15 +303,15 @@ Public Class MPUTest
     End Sub
 
     ''' <summary>
-    ''' The Gerätetest menu item passes mode 2 and the Demomode starten item passes mode 3; this
-    ''' form does not read these numbers itself.
+    ''' The Gerätetest menu item passes MPU_TEST (2) and the Demomode starten item passes
+    ''' MPU_HARDWARE_TEST (3); this form does not read these numbers itself.
     ''' </summary>
     Private Sub GerätetestToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GerätetestToolStripMenuItem.Click
-        Main.TestStarten(2)
+        Main.TestStarten(Main.MPU_TEST)
     End Sub
 
     Private Sub DemomodeStartenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DemomodeStartenToolStripMenuItem.Click
-        Main.TestStarten(3)
+        Main.TestStarten(Main.MPU_HARDWARE_TEST)
     End Sub
 
 End Class

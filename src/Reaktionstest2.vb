@@ -63,7 +63,7 @@ Public Class Reaktionstest2
         Fehler_optaku = 0
         Main.ModeTest2 = 0
         ' 13 makes Anzeige_Ampel redraw the optical list first.
-        aktTest = 13 'Index der aktuellen Testnummer
+        aktTest = Main.Tests.Optisch 'Index der aktuellen Testnummer
         nlfd = 0
 
         ' A count outside 1 to 20, such as the initial 0 of the shared field, falls back to
@@ -170,11 +170,11 @@ Public Class Reaktionstest2
 
         ' After the light changes, the list of the running test is redrawn; other aktTest values
         ' such as 18 leave all displays as they are.
-        If aktTest = 13 Then
+        If aktTest = Main.Tests.Optisch Then
             Anzeige_optisch()
-        ElseIf aktTest = 14 Then
+        ElseIf aktTest = Main.Tests.Akustisch Then
             Anzeige_akustisch()
-        ElseIf aktTest = 15 Then
+        ElseIf aktTest = Main.Tests.Zufall Then
             Anzeige_optaku()
         End If
 
@@ -659,7 +659,7 @@ Public Class Reaktionstest2
 
         ' 17 shows the totals and unlocks printing; 18 is set by the summary layout and restarts;
         ' any other state asks the device to start the next trial.
-        If aktTest = 17 Then
+        If aktTest = Main.Tests.Ende Then
             Anzeige_Gesamt()
             DruckvorschauToolStripMenuItem.Enabled = True
             DruckenToolStripMenuItem.Enabled = True
@@ -699,7 +699,7 @@ Public Class Reaktionstest2
         Dim Rnd1 As Integer = CInt(Int(6 * Rnd() + 1)) ' Generate random value between 1 and 6.
 
         ' 15 makes every Anzeige_Ampel call below redraw the combined list.
-        aktTest = 15
+        aktTest = Main.Tests.Zufall
 
         If D_toggle = True Then
             Main.ZufallTon = 0
@@ -742,7 +742,7 @@ Public Class Reaktionstest2
         If Main.SerialPort1.IsOpen = True Then Main.SerialPort1.Write("6")
 
         Main.ModeTest2 = 0
-        aktTest = 13 'Index der aktuellen Testnummer
+        aktTest = Main.Tests.Optisch 'Index der aktuellen Testnummer
         nlfd = 0
 
         ' Clears indexes 0 to 19, which covers every trial index reachable with nTest at most 20.
